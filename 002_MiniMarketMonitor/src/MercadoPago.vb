@@ -136,7 +136,7 @@ Public Class MercadoPago
         Try
             Conecta()
             Dim sql As String = "SELECT * FROM mp_config WHERE id=@id"
-            Dim conn As New MySqlCommand(sql, MiniMarket_Monitor.Conect.conn)
+            Dim conn As New MySqlCommand(sql, Global.MiniMarket_Monitor.Conect.conn)
             conn.Parameters.AddWithValue("@id", 1)
             Dim rdrx As MySqlDataReader = conn.ExecuteReader
             If rdrx.Read() Then
@@ -174,7 +174,7 @@ Public Class MercadoPago
         Try
             Conecta()
             Dim sql As String = "SELECT * FROM mp_cajas WHERE id=@caja"
-            Dim conn As New MySqlCommand(sql, MiniMarket_Monitor.Conect.conn)
+            Dim conn As New MySqlCommand(sql, Global.MiniMarket_Monitor.Conect.conn)
             conn.Parameters.AddWithValue("@caja", Cajaid)
             Dim rdrx As MySqlDataReader = conn.ExecuteReader
             If rdrx.Read() Then
@@ -204,7 +204,7 @@ Public Class MercadoPago
         Try
             Conecta()
             Dim sql As String = "SELECT * FROM mp_equipos_cajas WHERE equipo=@caja"
-            Dim conn As New MySqlCommand(sql, MiniMarket_Monitor.Conect.conn)
+            Dim conn As New MySqlCommand(sql, Global.MiniMarket_Monitor.Conect.conn)
             conn.Parameters.AddWithValue("@caja", Cajamp)
             Dim rdrx As MySqlDataReader = conn.ExecuteReader
             If rdrx.Read() Then

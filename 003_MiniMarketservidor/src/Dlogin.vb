@@ -127,6 +127,20 @@ Public Class Dlogin
         End Try
     End Function
 
+    Function Select_logter(ByVal ul As Dlogin) As MySqlDataReader
+        Conectax()
+        Try
+            Dim consul As String = "SELECT * FROM logueos WHERE cerrado=@cerrado"
+            Dim micomando As New MySqlCommand(consul, connx)
+            micomando.Parameters.AddWithValue("@cerrado", 0)
+            Return micomando.ExecuteReader
+        Catch ex As Exception
+            MsgBox("Error al obtener Logueos del Servidor: " & ex.Message, MsgBoxStyle.Critical)
+            Dconx()
+            Return Nothing
+        End Try
+    End Function
+
     Function insert_log(ByVal ul As Dlogin) As Boolean
         Dim ok As Boolean = False
         Dim diaH As String = System.DateTime.Now.ToString("yyyy-MM-dd HH:mm:ss")

@@ -60,7 +60,6 @@ Public Class Lbackup
             Using fbd As New FolderBrowserDialog()
                 fbd.Description = "Seleccione la carpeta donde desea guardar los backups de este cierre"
                 fbd.ShowNewFolderButton = True
-                fbd.InitialDirectory = pathDefault
                 fbd.SelectedPath = pathDefault
                 If fbd.ShowDialog() = DialogResult.OK Then
                     pathDestino = fbd.SelectedPath

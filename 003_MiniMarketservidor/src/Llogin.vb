@@ -30,5 +30,9 @@ Public Class Llogin
         Dim d As New Dlogin
         insert_log = d.insert_log(d)
     End Function
+    Public Function Select_logter()
+        Dim d As New Dlogin
+        Select_logter = d.Select_logter(d)
+    End Function
 
 End Class

@@ -33,7 +33,7 @@ Partial Public Class prod
     <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
      Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0"),  _
      Global.System.Obsolete("This API supports obsolete formatter-based serialization. It should not be call"& _ 
-        "ed or extended by application code.", DiagnosticId:="SYSLIB0051")>  _
+        "ed or extended by application code.")>  _
     Protected Sub New(ByVal info As Global.System.Runtime.Serialization.SerializationInfo, ByVal context As Global.System.Runtime.Serialization.StreamingContext)
         MyBase.New(info, context, false)
         If (Me.IsBinarySerialized(info, context) = true) Then
@@ -320,7 +320,7 @@ Partial Public Class prod
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0"),  _
          Global.System.Obsolete("This API supports obsolete formatter-based serialization. It should not be call"& _ 
-            "ed or extended by application code.", DiagnosticId:="SYSLIB0051")>  _
+            "ed or extended by application code.")>  _
         Protected Sub New(ByVal info As Global.System.Runtime.Serialization.SerializationInfo, ByVal context As Global.System.Runtime.Serialization.StreamingContext)
             MyBase.New(info, context)
             Me.InitVars

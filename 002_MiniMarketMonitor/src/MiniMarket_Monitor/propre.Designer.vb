@@ -28,7 +28,7 @@ Public Class propre
   End Sub
 
   <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0"),
-   Global.System.Obsolete("This API supports obsolete formatter-based serialization. It should not be called or extended by application code.", DiagnosticId:="SYSLIB0051")>
+   Global.System.Obsolete("This API supports obsolete formatter-based serialization. It should not be called or extended by application code.")>
   Protected Sub New(ByVal info As Global.System.Runtime.Serialization.SerializationInfo, ByVal context As Global.System.Runtime.Serialization.StreamingContext)
     MyBase.New(info, context, False)
     If (Me.IsBinarySerialized(info, context) = True) Then
@@ -294,7 +294,7 @@ Public Class propre
     End Sub
 
     <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0"),
-     Global.System.Obsolete("This API supports obsolete formatter-based serialization. It should not be called or extended by application code.", DiagnosticId:="SYSLIB0051")>
+     Global.System.Obsolete("This API supports obsolete formatter-based serialization. It should not be called or extended by application code.")>
     Protected Sub New(ByVal info As Global.System.Runtime.Serialization.SerializationInfo, ByVal context As Global.System.Runtime.Serialization.StreamingContext)
       MyBase.New(info, context)
       Me.InitVars()

@@ -1,0 +1,31 @@
+Imports System.Reflection
+
+''' <summary>
+''' Closes every message box a test reaches and records its text, so no modal dialog hangs a run.
+''' A WinForms timer ticks inside the modal loop of the dialog it then closes.
+''' </summary>
+Public Module Dialogos
+    Public ReadOnly Vistos As New List(Of String)
+    Private reloj As Timer
+
+    Public Sub Vigilar()
+        Vistos.Clear()
+        If reloj IsNot Nothing Then reloj.Dispose()
+        reloj = New Timer With {.Interval = 100}
+        AddHandler reloj.Tick, AddressOf Revisar
+        reloj.Start()
+    End Sub
+
+    Private Sub Revisar(sender As Object, e As EventArgs)
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If f.GetType().Name <> "MessageBoxForm" Then Continue For
+            Dim campo As FieldInfo = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+            Vistos.Add(CStr(campo.GetValue(f)))
+            f.Close()
+        Next
+    End Sub
+
+    Public Function Ultimo() As String
+        Return If(Vistos.Count = 0, "", Vistos(Vistos.Count - 1))
+    End Function
+End Module
