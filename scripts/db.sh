@@ -16,8 +16,6 @@
 #   MM_DB_PORT     TCP port on 127.0.0.1 (3306)
 #   MM_BACK_USER / MM_BACK_PWD     account for database mback (mback / mback_pwd)
 #   MM_XPERT_USER / MM_XPERT_PWD   account for database Marketdb (marketdb / marketdb_pwd)
-#   MM_MACETA_SEED file of KEY=VALUE lines that replace the @@KEY@@ placeholders of
-#                  mback.sql (<repo>/003_MiniMarketservidor/db/maceta.seed)
 set -e
 
 REPO=$(cd "$(dirname "${BASH_SOURCE[0]}")/.." && pwd)
@@ -29,7 +27,6 @@ BACK_USER=${MM_BACK_USER:-mback}
 BACK_PWD=${MM_BACK_PWD:-mback_pwd}
 XPERT_USER=${MM_XPERT_USER:-marketdb}
 XPERT_PWD=${MM_XPERT_PWD:-marketdb_pwd}
-SEED=${MM_MACETA_SEED:-$SQL_DIR/maceta.seed}
 
 SOCK=$DB_DIR/mariadb.sock
 PIDFILE=$DB_DIR/mariadb.pid
@@ -66,25 +63,6 @@ print_info() {
     echo "  mback:        mariadb --no-defaults -h 127.0.0.1 -P $DB_PORT -u $BACK_USER -p mback"
 }
 
-# mback.sql with each @@KEY@@ replaced by the VALUE of the line KEY=VALUE in the seed file.
-mback_sql() {
-    local script="" key val line out
-    while IFS= read -r line || [ -n "$line" ]; do
-        case $line in ''|'#'*) continue ;; esac
-        key=${line%%=*}
-        val=${line#*=}
-        [[ $key =~ ^[A-Z_]+$ ]] || die "$SEED: bad line: $line"
-        [[ $val != *"'"* ]] || die "$SEED: value of $key contains a quote"
-        val=$(printf '%s' "$val" | sed -e 's/[\\&|]/\\&/g')
-        script+="s|@@${key}@@|${val}|g;"
-    done < "$SEED"
-    out=$(sed -e "$script" "$SQL_DIR/mback.sql")
-    if grep -qo '@@[A-Z_]*@@' <<<"$out"; then
-        die "$SEED has no value for: $(grep -o '@@[A-Z_]*@@' <<<"$out" | sort -u | tr '\n' ' ')"
-    fi
-    printf '%s\n' "$out"
-}
-
 accounts_sql() {
     local host
     for host in 127.0.0.1 localhost; do
@@ -110,13 +88,6 @@ start() {
         print_info
         return 0
     fi
-    local mback=""
-    if [ ! -f "$MARKER" ]; then
-        [ -f "$SEED" ] ||
-            die "missing $SEED (KEY=VALUE lines for HILO, VASO, CANASTO, PAQUETE, CAJA, FIN: the values Funciones.Cifrar gives for 3.501, 3, 0, 0, 0, 0); set MM_MACETA_SEED to use another file"
-        mback=$(mback_sql)
-    fi
-
     mkdir -p "$DB_DIR"
     if [ ! -d "$DB_DIR/mysql" ]; then
         echo "Initialising $DB_DIR ..."
@@ -146,7 +117,7 @@ start() {
     if [ ! -f "$MARKER" ]; then
         echo "Loading Marketdb and mback ..."
         sql < "$SQL_DIR/Marketdb.sql"
-        sql <<<"$mback"
+        sql < "$SQL_DIR/mback.sql"
         accounts_sql | sql
         date '+%F %T' > "$MARKER"
     fi

@@ -7,9 +7,6 @@
 -- non-empty value, different on every call); Cifrar("") is "" and Descifrar("") is "".
 -- Columns that the code reads with no DBNull check are NOT NULL with a default.
 --
--- The placeholders @@HILO@@, @@VASO@@, @@CANASTO@@, @@PAQUETE@@, @@CAJA@@ and @@FIN@@ are
--- replaced by scripts/db.sh from db/maceta.seed before this file is run.
---
 -- The script can be run again: tables are created only when missing and seed rows are
 -- inserted only when missing.
 
@@ -142,18 +139,20 @@ CREATE TABLE IF NOT EXISTS mp_equipos_cajas (
 INSERT IGNORE INTO vendedores (Id, nom, tel, dir, ciu, ema, usua, passw, nivel) VALUES
   (1, 'Administrador', '', '', '', '', 'admin', '1234', 1);
 
--- Licence row. Each placeholder stands for Funciones.Cifrar(<plain>) made with the default
--- MM_AES_KEY (MiniMarket-local-key):
---   @@HILO@@    = Cifrar("3.501")  version
---   @@VASO@@    = Cifrar("3")      PCs allowed: the server and up to two terminals
---   @@CANASTO@@ = Cifrar("0")      not final (demo)
---   @@PAQUETE@@ = Cifrar("0")      no e-mailed shift report
---   @@CAJA@@    = Cifrar("0")      opening cash
---   @@FIN@@     = Cifrar("0")      counter
+-- Licence row, each value made by the program's own Funciones.Cifrar under the default
+-- MM_AES_KEY (MiniMarket-local-key): hilo "3.501" (version), vaso "3" (PCs allowed: the server
+-- and up to two terminals), canasto "0" (not final), paquete "0" (no e-mailed shift report),
+-- caja "0" (opening cash), fin "0" (counter).
 -- lucky, metro and arbol are empty (Cifrar("") is ""): no serial, expiry date, key or token
 -- is seeded; the server program's first start writes them. logo is NULL.
 INSERT IGNORE INTO maceta (id, hilo, vaso, canasto, paquete, caja, fin, lucky, metro, arbol, logo) VALUES
-  (1, '@@HILO@@', '@@VASO@@', '@@CANASTO@@', '@@PAQUETE@@', '@@CAJA@@', '@@FIN@@', '', '', '', NULL);
+  (1,
+   '8lfiHYbjaralyMGRMe7piZyGJrLJ8Vhvx6KQhY/ekB+t2m9jZMlUXqGwOTa1tvgjMTA4yaumpMyz5Ji9MJ9j6w==',
+   'Bp3/74Ttop3nJZkJSQE4MeD5VdvEBz3ngAEnKZ5bKK//BJMUM15FrLTd3VbZ8PM6Nnjy2ygRD543CwquvCI6ow==',
+   '4vBm3zSQqxqqCS96stmeZVATXgzd4KpIL32WOxn8DzlZIGXI2wkO6fuFzycgIphEdJaJ+qbvQEwppjxw1uJZew==',
+   'gMLeRfrMBFuQkPxszD8iBvCEtYehYBHFDF4CT9i/l8D9FjubG9gYQOFumkqgRXBP1qmuG8Fb46KOsA0hc0enBQ==',
+   'PjXC/gIDqG1fqBJZ8StCwqr6G/xFM1MHPSCz6N1V/7f+XSQM41E6UXUytdmY9bdDoTTWYxyAQ7wPnNECUoKIEw==',
+   '5XKFnsZEYq8areR2QbrKp8/Xs3EVJ1RZu7BOTAxpoQNKwruelSktdjKE1UOsW1SVx9sLjAWpI5Kwj9LBYKyXEQ==', '', '', '', NULL);
 
 INSERT IGNORE INTO licencia (Id, blz, pre) VALUES
   (1, 0, NULL);
