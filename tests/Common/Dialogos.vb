@@ -29,3 +29,26 @@ Public Module Dialogos
         Return If(Vistos.Count = 0, "", Vistos(Vistos.Count - 1))
     End Function
 End Module
+
+Public Module Esperas
+    ''' <summary>Lets the forms run until the condition holds; fails the test after the time given.</summary>
+    Public Sub Esperar(condicion As Func(Of Boolean), Optional segundos As Integer = 30)
+        Dim limite As DateTime = DateTime.Now.AddSeconds(segundos)
+        While Not condicion()
+            If DateTime.Now > limite Then Throw New TimeoutException("La condición no se cumplió en " & segundos & " s")
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        End While
+    End Sub
+
+    Public Function Abierto(Of T As Form)() As T
+        Return Application.OpenForms.OfType(Of T)().FirstOrDefault()
+    End Function
+
+    ''' <summary>Closes every form the program left open, so the next test starts with none.</summary>
+    Public Sub CerrarFormularios()
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            f.Dispose()
+        Next
+    End Sub
+End Module
