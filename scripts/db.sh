@@ -88,17 +88,17 @@ start() {
         print_info
         return 0
     fi
-    mkdir -p "$DB_DIR"
+    mkdir -p "$DB_DIR" "$DB_DIR.tmp"
     if [ ! -d "$DB_DIR/mysql" ]; then
         echo "Initialising $DB_DIR ..."
         mariadb-install-db --no-defaults --datadir="$DB_DIR" --user=root \
-            --auth-root-authentication-method=socket --skip-test-db \
+            --auth-root-authentication-method=socket --skip-test-db --tmpdir="$DB_DIR.tmp" \
             --lower-case-table-names=1 >"$DB_DIR/install.log" 2>&1 ||
             die "mariadb-install-db failed, see $DB_DIR/install.log"
     fi
 
     rm -f "$SOCK" "$PIDFILE"
-    setsid mariadbd --no-defaults --user=root --datadir="$DB_DIR" \
+    setsid mariadbd --no-defaults --user=root --datadir="$DB_DIR" --tmpdir="$DB_DIR.tmp" \
         --socket="$SOCK" --pid-file="$PIDFILE" --log-error="$LOG" \
         --bind-address=127.0.0.1 --port="$DB_PORT" \
         --lower-case-table-names=1 --skip-name-resolve \
