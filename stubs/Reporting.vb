@@ -15,8 +15,10 @@ Namespace Global.AspNetCore.Reporting
     End Class
 
     Public Class LocalReport
-        Private ReadOnly rutaReporte As String
-        Private ReadOnly fuentes As New List(Of KeyValuePair(Of String, DataTable))
+        ' What the last report executed was made from (its file and data sources), for tests.
+        Public Shared Ultimo As LocalReport
+        Public ReadOnly rutaReporte As String
+        Public ReadOnly fuentes As New List(Of KeyValuePair(Of String, DataTable))
 
         Public Sub New(rdlcPath As String)
             rutaReporte = rdlcPath
@@ -27,6 +29,7 @@ Namespace Global.AspNetCore.Reporting
         End Sub
 
         Public Function Execute(type As RenderType, pageIndex As Integer, parameters As Dictionary(Of String, String)) As ReportResult
+            Ultimo = Me
             Dim lineas As New List(Of String) From {Path.GetFileNameWithoutExtension(rutaReporte)}
             Dim imagenes As New List(Of Image)
             For Each fuente In fuentes

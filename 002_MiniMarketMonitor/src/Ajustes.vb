@@ -4,8 +4,9 @@ Imports System.Net.Mail
 
 Public Class Ajustes
     ''' <summary>
-    ''' These values are what guarda1 saves. They start at 0 and change only in the CheckedChanged
-    ''' and SelectionChangeCommitted handlers below.
+    ''' These values are what guarda1 saves. imp starts at the printer setting Load shows; the
+    ''' others start at 0. They change in the CheckedChanged and SelectionChangeCommitted handlers
+    ''' below.
     ''' </summary>
     Dim ema As Integer
     Dim imp As Integer
@@ -45,6 +46,7 @@ Public Class Ajustes
 
 
         ' Any value other than 0, 1 or 2 leaves both printer choices unchecked.
+        imp = Loginp.imp
         If Loginp.imp = 0 Then
             noprint.Checked = True
             Panel2.Visible = False

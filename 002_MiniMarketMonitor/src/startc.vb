@@ -127,9 +127,9 @@ Public Class startc
                                 Loginp.ini = 0
                             End If
                         End If
-                        ' Any value other than "no" in any letter case, including a null that
-                        ' reads as "", sets imp to 1.
-                        Loginp.imp = If(rd2("imp").ToString().ToLower() = "no", 0, 1)
+                        ' Ajustes saves imp as 0 (no printing), 1 (58 mm) or 2 (80 mm); "no", the
+                        ' first-run value, reads as 0.
+                        Loginp.imp = If(rd2("imp").ToString().ToLower() = "no", 0, CInt(rd2("imp")))
                         Loginp.nimp = If(IsDBNull(rd2("nimp")), "", rd2("nimp").ToString())
 
                     Else

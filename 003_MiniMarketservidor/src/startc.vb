@@ -114,9 +114,9 @@ Public Class startc
                                 Loginp.ini = 0 ' Valor predeterminado si no se puede convertir
                             End If
                         End If
-                        ' Any value other than "no", compared case-insensitively, gives 1. That
-                        ' includes empty and NULL.
-                        Loginp.imp = If(dr1("imp").ToString.ToLower = "no", 0, 1)
+                        ' Ajustes saves imp as 0 (no printing), 1 (58 mm) or 2 (80 mm); "no", the
+                        ' first-run value, reads as 0.
+                        Loginp.imp = If(dr1("imp").ToString.ToLower = "no", 0, CInt(dr1("imp")))
 
                         Loginp.nimp = If(IsDBNull(dr1("nimp")), "", dr1("nimp").ToString)
                     Else
