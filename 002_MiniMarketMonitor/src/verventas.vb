@@ -5,6 +5,8 @@ Public Class verventas
     Private idv As Integer
     Private Sub verventas_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.Text = "Ver Ventas desde " & Loginp.fechalog
+        ' The print button shows only when printing is on, as in ver_v.
+        Bimp.Visible = Loginp.imp <> 0
         Try
             Dim sql0 As String
             ' Grid column indices below rely on this column order: the ventas columns first (0 id,

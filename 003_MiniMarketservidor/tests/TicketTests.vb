@@ -78,6 +78,10 @@ Public Class TicketTests
             Assert.True(New startc().inicio(Nothing))
             Assert.Equal(eleccion, Loginp.imp)
             Assert.Equal(If(eleccion = 0, "no", "PDF"), Loginp.nimp)
+            Dim v As New verventas()
+            v.Show()
+            Assert.Equal(eleccion <> 0, v.Bimp.Visible)
+            v.Close()
         Next
     End Sub
 End Class
