@@ -4,7 +4,7 @@
 ''' </summary>
 Public Class Lvendedor
     Public Function Insertar_tec(ByVal nom As String, ByVal tel As String, ByVal dire As String, ByVal ciu As String, ByVal ema As String, ByVal user As String, ByVal niv As Integer)
-        Dim d As New Dvendedor(nom, tel, dire, ciu, ema, user, niv)
+        Dim d As New Dvendedor(nom, tel, ema, dire, ciu, user, niv)
         ' The data-layer result is reduced to a plain True or False. No return type is declared,
         ' so callers get that Boolean boxed as Object.
         If d.Insertar_tec(d) Then

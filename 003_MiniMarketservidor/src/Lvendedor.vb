@@ -4,7 +4,7 @@ Public Class Lvendedor
     ''' Insert and update take no password; only New_tec and Update_pass2 pass one.
     ''' </summary>
     Public Function Insertar_tec(ByVal nom As String, ByVal tel As String, ByVal dire As String, ByVal ciu As String, ByVal ema As String, ByVal user As String, ByVal niv As Integer)
-        Dim d As New Dvendedor(nom, tel, dire, ciu, ema, user, niv)
+        Dim d As New Dvendedor(nom, tel, ema, dire, ciu, user, niv)
         If d.Insertar_tec(d) Then Return True Else Return False
 
     End Function

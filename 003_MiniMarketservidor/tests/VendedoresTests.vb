@@ -1,0 +1,56 @@
+Imports System.Reflection
+
+Public Class VendedoresTests
+    Implements IDisposable
+
+    Public Sub New()
+        BaseDatos.Reiniciar()
+        Dialogos.Vigilar()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Esperas.CerrarFormularios()
+    End Sub
+
+    ''' <summary>Clicks a grid row as the user does: the row becomes current, then the grid's Click runs.</summary>
+    Friend Shared Sub ClicEnFila(grilla As DataGridView, fila As Integer)
+        grilla.CurrentCell = grilla.Rows(fila).Cells.Cast(Of DataGridViewCell).First(Function(c) c.Visible)
+        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grilla, {EventArgs.Empty})
+    End Sub
+
+    <Fact>
+    Public Sub UnVendedorNuevoSeGuardaConSusDatosEnSuLugarYCambiaOReiniciaSuClave()
+        Dim f As New Vendedores
+        f.Show()
+        f.Nuevo.PerformClick()
+        f.Nombre.Text = "Juan Perez"
+        f.telfono.Text = "555-1234"
+        f.direccion.Text = "Calle Falsa 123"
+        f.ciudad.Text = "Rosario"
+        f.email.Text = "juan@example.com"
+        f.ususario.Text = "juanp"
+        f.Cbniv.SelectedValue = 2
+        f.guarda.PerformClick()
+
+        Dim id As Integer = CInt(BaseDatos.Valor("mback", "SELECT Id FROM vendedores WHERE usua='juanp'"))
+        Assert.Equal("Calle Falsa 123|Rosario|juan@example.com|1234|2",
+                     CStr(BaseDatos.Valor("mback", "SELECT CONCAT_WS('|', dir, ciu, ema, passw, nivel) FROM vendedores WHERE Id=" & id)))
+        ClicEnFila(f.DataGridView1, f.DataGridView1.Rows.Cast(Of DataGridViewRow).First(Function(r) CInt(r.Cells(0).Value) = id).Index)
+        Assert.Equal({"Calle Falsa 123", "Rosario", "juan@example.com"}, {f.direccion.Text, f.ciudad.Text, f.email.Text})
+
+        f.editar.PerformClick()
+        f.telfono.Text = "555-9999"
+        f.guarda.PerformClick()
+        Assert.Equal("555-9999", CStr(BaseDatos.Valor("mback", "SELECT tel FROM vendedores WHERE Id=" & id)))
+
+        Loginp.id = id
+        Dim p As New pass
+        p.Show()
+        p.tpas1.Text = "clave9"
+        p.tpas2.Text = "clave9"
+        p.guarda2.PerformClick()
+        Assert.Equal("clave9", CStr(BaseDatos.Valor("mback", "SELECT passw FROM vendedores WHERE Id=" & id)))
+        Call New Lvendedor().Update_pass(id)
+        Assert.Equal("1234", CStr(BaseDatos.Valor("mback", "SELECT passw FROM vendedores WHERE Id=" & id)))
+    End Sub
+End Class
