@@ -16,6 +16,7 @@ Public Class Datos_sis
             fisco = recup.Item("cat")
             ema = recup.Item("ema")
         End If
+        recup.Close()
         nom.Text = nomb
         dire.Text = direc
         ciu.Text = ciud
