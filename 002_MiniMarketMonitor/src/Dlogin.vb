@@ -270,12 +270,13 @@ Public Class Dlogin
         Dim cant As Integer = 0
         Conecta(False)
         Try
-            Dim consult As String = "SELECT COUNT(*) FROM nucleo WHERE muni = 'F8h8o91+M/u7J/P5q52S2g=='"
+            Dim consult As String = "SELECT muni FROM nucleo"
             Dim comm As New MySqlCommand(consult, conn)
-            Dim cantidad As Object = comm.ExecuteScalar()
-            If cantidad IsNot DBNull.Value Then
-                cant = Convert.ToInt32(cantidad)
-            End If
+            Using reader As MySqlDataReader = comm.ExecuteReader()
+                While reader.Read()
+                    If Funciones.Descifrar(reader("muni").ToString()) = "1" Then cant += 1
+                End While
+            End Using
         Catch ex As Exception
             MsgBox("Error en Cantidad de equipos autorizados: " & ex.Message, MsgBoxStyle.ApplicationModal)
         Finally

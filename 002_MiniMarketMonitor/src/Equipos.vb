@@ -8,9 +8,10 @@ Public Class Equipos
         ' Save stays off until a row is clicked, because the click is what sets ide, hab and serv.
         guarda1.Enabled = False
         Try
-            Dim str As String = "select * from Cpu"
+            Dim str As String = "select * from nucleo"
             Dim dt As New DataTable()
             dt = selectdtc(str)
+            Descifrar_nucleo(dt)
             If dt.Rows.Count > 0 Then
                 DataGridView1.DataSource = dt
                 Dim estilo As EstiloDatagrid = New EstiloDatagrid(DataGridView1)
@@ -85,9 +86,10 @@ Public Class Equipos
             Dim DEActi As New Dlogin()
             DEActi.habilita(ide, hab)
             Try
-                Dim str As String = "select * from cpu"
+                Dim str As String = "select * from nucleo"
                 Dim dt As New DataTable()
-                dt = selectdt(str)
+                dt = selectdtc(str)
+                Descifrar_nucleo(dt)
                 If dt.Rows.Count > 0 Then
                     DataGridView1.DataSource = dt
                     Dim estilo As EstiloDatagrid = New EstiloDatagrid(DataGridView1)
@@ -111,9 +113,10 @@ Public Class Equipos
                 Dim DEActi As New Dlogin()
                 DEActi.habilita(ide, hab)
                 Try
-                    Dim str As String = "select * from cpu"
+                    Dim str As String = "select * from nucleo"
                     Dim dt As New DataTable()
-                    dt = selectdt(str)
+                    dt = selectdtc(str)
+                    Descifrar_nucleo(dt)
                     If dt.Rows.Count > 0 Then
                         DataGridView1.DataSource = dt
                         Dim estilo As EstiloDatagrid = New EstiloDatagrid(DataGridView1)
@@ -142,6 +145,17 @@ Public Class Equipos
             MsgBox("Su licencia soporta " & Loginp.lic & " Equipos habilitados")
         End If
 
+    End Sub
+
+    ''' <summary>
+    ''' nucleo keeps grano, river, muni and mozo (columns 1 to 4) as Cifrar text; the grid shows them plain.
+    ''' </summary>
+    Private Sub Descifrar_nucleo(dt As DataTable)
+        For Each fila As DataRow In dt.Rows
+            For c As Integer = 1 To 4
+                fila(c) = Descifrar(fila(c).ToString())
+            Next
+        Next
     End Sub
 
     Private Sub Des_CheckedChanged(sender As Object, e As EventArgs) Handles Des.CheckedChanged

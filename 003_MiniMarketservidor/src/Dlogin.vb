@@ -239,12 +239,13 @@ Public Class Dlogin
         Dim cantPos As Integer = 0
         Conecta()
         Try
-            Dim consul As String = "SELECT COUNT(*) FROM nucleo WHERE muni = 'F8h8o91+M/u7J/P5q52S2g=='"
+            Dim consul As String = "SELECT muni FROM nucleo"
             Dim micomando As New MySqlCommand(consul, conn)
-            Dim result = micomando.ExecuteScalar()
-            If result IsNot DBNull.Value Then
-                cantPos = Convert.ToInt32(result)
-            End If
+            Using dr As MySqlDataReader = micomando.ExecuteReader()
+                While dr.Read()
+                    If Descifrar(dr("muni").ToString) = "1" Then cantPos += 1
+                End While
+            End Using
         Catch ex As Exception
             MsgBox("Error en Cantidad de equipos autorizados: " & ex.Message, MsgBoxStyle.ApplicationModal)
         Finally
