@@ -4,8 +4,9 @@ Imports System.Net.Mail
 
 Public Class Ajustes
     ''' <summary>
-    ''' These values are what guarda1 saves. They start at 0 and change only in the CheckedChanged
-    ''' and SelectionChangeCommitted handlers below.
+    ''' These values are what guarda1 saves. Load starts ema and blz at the saved settings and pre at
+    ''' the prefix it shows; then they change only in the CheckedChanged and SelectionChangeCommitted
+    ''' handlers below.
     ''' </summary>
     Dim ema As Integer
     Dim imp As Integer
@@ -15,6 +16,8 @@ Public Class Ajustes
     Public con, fam, cod, des, det, fot, ext, nfot, ncf, nca As String
     Private Sub Ajustes_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Panel2.Visible = False
+        ema = Loginp.ema
+        blz = Loginp.blz
 
 
         If Loginp.ema = 0 Then
@@ -42,6 +45,7 @@ Public Class Ajustes
             Panel4.Visible = True
             ComboBox2.SelectedItem = Loginp.pre
         End If
+        pre = CInt(ComboBox2.SelectedItem.ToString)
 
 
         ' Any value other than 0, 1 or 2 leaves both printer choices unchecked.

@@ -367,7 +367,7 @@ Public Class Dlicencia
             ' -----------------------------------------------------------
             Using cmd As New MySqlCommand(query, conn)
                 cmd.Parameters.AddWithValue("@fin", LicFin)
-                cmd.Parameters.AddWithValue("@pre", LicPin)
+                cmd.Parameters.AddWithValue("@pre", LicIni)
 
                 If cmd.ExecuteNonQuery() Then ' Ejecutamos el comando y verificamos si afectó filas
                     ret = True ' Si afectó filas, el resultado es True

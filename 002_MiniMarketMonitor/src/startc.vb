@@ -255,6 +255,13 @@ Public Class startc
             Loginp.ema = l4
             Loginp.caja = l5
             Loginp.ultar = l6
+            ' The scale setting saved by Ajustes (setup_blz).
+            Using rdb As MySqlDataReader = New MySqlCommand("SELECT blz, IFNULL(pre, 0) AS pre FROM licencia WHERE Id=1", conn).ExecuteReader()
+                If rdb.Read() Then
+                    Loginp.blz = Convert.ToInt32(rdb("blz"))
+                    Loginp.pre = Convert.ToInt32(rdb("pre"))
+                End If
+            End Using
 
             ' Generar Serial y Key
             Dim serialOut As New StringBuilder(255)

@@ -253,7 +253,7 @@ Public Class Dlicencia
             Dim sql As String = "UPDATE licencia SET blz=@fin, pre=@pre WHERE Id=1"
             Using cmd As MySqlCommand = New MySqlCommand(sql, Conect.conn)
                 cmd.Parameters.AddWithValue("@fin", Me.LicFin)
-                cmd.Parameters.AddWithValue("@pre", Me.LicPin)
+                cmd.Parameters.AddWithValue("@pre", Me.LicIni)
 
                 If cmd.ExecuteNonQuery <> 0 Then
                     Retorno = True

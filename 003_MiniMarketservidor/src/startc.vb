@@ -193,6 +193,13 @@ Public Class startc
             Loginp.ema = ema
             Loginp.caja = caja
             Loginp.ultar = ultar
+            ' The scale setting saved by Ajustes (setup_blz).
+            Using drb As MySqlDataReader = New MySqlCommand("SELECT blz, IFNULL(pre, 0) AS pre FROM licencia WHERE Id=1", conn).ExecuteReader()
+                If drb.Read() Then
+                    Loginp.blz = Convert.ToInt32(drb("blz"))
+                    Loginp.pre = Convert.ToInt32(drb("pre"))
+                End If
+            End Using
 
             ' Verificar si la licencia ya está consumida antes de procesar cualquier otra cosa
             If Dlicencia.VerificarLicencia(serietmp) Then
