@@ -63,6 +63,7 @@ Partial Class inicio_admin
         Me.contenedor = New System.Windows.Forms.Panel()
         Me.Timer1 = New System.Windows.Forms.Timer(Me.components)
         Me.RestaurarBackupToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.GenerarBackupToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.Panel1.SuspendLayout()
         CType(Me.PictureBox1, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.Panel2.SuspendLayout()
@@ -285,7 +286,7 @@ Partial Class inicio_admin
         '
         'AjustesToolStripMenuItem
         '
-        Me.AjustesToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.DatosToolStripMenuItem, Me.FPagoToolStripMenuItem, Me.BotonesToolStripMenuItem, Me.EquiposToolStripMenuItem, Me.ConfigToolStripMenuItem, Me.RestaurarBackupToolStripMenuItem, Me.VersíonToolStripMenuItem})
+        Me.AjustesToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.DatosToolStripMenuItem, Me.FPagoToolStripMenuItem, Me.BotonesToolStripMenuItem, Me.EquiposToolStripMenuItem, Me.ConfigToolStripMenuItem, Me.GenerarBackupToolStripMenuItem, Me.RestaurarBackupToolStripMenuItem, Me.VersíonToolStripMenuItem})
         Me.AjustesToolStripMenuItem.Name = "AjustesToolStripMenuItem"
         Me.AjustesToolStripMenuItem.Size = New System.Drawing.Size(57, 29)
         Me.AjustesToolStripMenuItem.Text = "Ajustes"
@@ -346,6 +347,12 @@ Partial Class inicio_admin
         Me.RestaurarBackupToolStripMenuItem.Name = "RestaurarBackupToolStripMenuItem"
         Me.RestaurarBackupToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.RestaurarBackupToolStripMenuItem.Text = "Restaurar Backup"
+        '
+        'GenerarBackupToolStripMenuItem
+        '
+        Me.GenerarBackupToolStripMenuItem.Name = "GenerarBackupToolStripMenuItem"
+        Me.GenerarBackupToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
+        Me.GenerarBackupToolStripMenuItem.Text = "Generar Backup"
         '
         'inicio_admin
         '
@@ -415,4 +422,5 @@ Partial Class inicio_admin
     Friend WithEvents VerVentasToolStripMenuItem1 As ToolStripMenuItem
     Friend WithEvents PagosRealizadosToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents RestaurarBackupToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents GenerarBackupToolStripMenuItem As ToolStripMenuItem
 End Class

@@ -246,6 +246,10 @@ Public Class inicio_admin
         pass.Show()
     End Sub
 
+    Private Sub GenerarBackupToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles GenerarBackupToolStripMenuItem.Click
+        Call New Lbackup().GenerarBackups()
+    End Sub
+
     Private Sub RestaurarBackupToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles RestaurarBackupToolStripMenuItem.Click
         ' 1. Pedir al usuario que seleccione el archivo de backup
         Using openFileDialog As New OpenFileDialog()
@@ -331,10 +335,13 @@ Public Class inicio_admin
 
                         If nombreBaseTarget = "Marketdb (Local)" Then
                             conConectada = dbOp.Conectax()
+                            connTarget = Conect.connx
                         ElseIf nombreBaseTarget = "mback (Local)" Then
                             conConectada = dbOp.Conecta()
+                            connTarget = Conect.conn
                         ElseIf nombreBaseTarget = "Web" Then
                             conConectada = dbOp.Conectaq()
+                            connTarget = Conect.connq
                         End If
 
                         ' A False result skips the script, but the Finally block still runs.

@@ -1,0 +1,80 @@
+Imports System.IO
+Imports System.Reflection
+
+Public Class BackupTests
+    Implements IDisposable
+
+    Private ReadOnly carpeta As String = Path.Combine(Path.GetTempPath(), "mm_backup_" & Guid.NewGuid().ToString("N"))
+    Private archivoElegido As String
+    Private WithEvents reloj As New Timer With {.Interval = 100}
+
+    Public Sub New()
+        BaseDatos.Reiniciar()
+        Dialogos.Vigilar()
+        Directory.CreateDirectory(carpeta)
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        reloj.Dispose()
+        Esperas.CerrarFormularios()
+        Directory.Delete(carpeta, True)
+    End Sub
+
+    ' Logs in as the administrator the way a user does, so the shared connections are in the
+    ' state the program leaves them in.
+    Private Shared Function Entrar() As inicio_admin
+        Loginp.ok = 0
+        Loginp.serverok = 0
+        Call New SplashForm().Show()
+        Esperas.Esperar(Function() Esperas.Abierto(Of Login)() IsNot Nothing)
+        Dim l As Login = Esperas.Abierto(Of Login)()
+        l.usertxt.Text = "admin"
+        l.passtxt.Text = "1234"
+        l.entrar.PerformClick()
+        Esperas.Esperar(Function() Esperas.Abierto(Of inicio_admin)() IsNot Nothing)
+        Return Esperas.Abierto(Of inicio_admin)()
+    End Function
+
+    ' Types the chosen file into the open-file dialog and presses Open, as a user would.
+    Private Sub reloj_Tick(sender As Object, e As EventArgs) Handles reloj.Tick
+        Dim dlg As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.GetType().Name = "DialogForm")
+        If dlg Is Nothing OrElse Not dlg.Visible Then Exit Sub
+        Dim fd As Object = dlg.GetType().GetField("owner", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dlg)
+        Dim campo = Function(n As String) GetType(FileDialog).GetField(n, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(fd)
+        CType(campo("fileNameComboBox"), ComboBox).Text = archivoElegido
+        CType(campo("openSaveButton"), Button).PerformClick()
+    End Sub
+
+    ' Keeps the backup folder in Config as Lbackup does (the program's OleDb, late bound: the
+    ' test project also sees System.Data's classes of the same name).
+    Private Shared Sub GuardarCarpetaEnConfig(ruta As String)
+        Dim c As New Conect
+        c.Conectam()
+        Dim cmd As Object = Activator.CreateInstance(GetType(Conect).Assembly.GetType("System.Data.OleDb.OleDbCommand"), "UPDATE [Ruta] SET [foto] = ? WHERE ID = 1", Conect.connm)
+        cmd.Parameters.AddWithValue("?", Funciones.Cifrar(ruta))
+        cmd.ExecuteNonQuery()
+        c.Dconm()
+    End Sub
+
+    <Fact>
+    Public Sub UnBackupDeLaTiendaConVentasSeRestauraTrasVaciarLasVentas()
+        GuardarCarpetaEnConfig(carpeta)
+        Dim adm As inicio_admin = Entrar()
+        BaseDatos.Valor("Marketdb", "INSERT INTO ventas (idv, tot, idfp, idc) VALUES (1, 1500.50, 1, 0), (1, 320, 5, 0)")
+
+        adm.GenerarBackupToolStripMenuItem.PerformClick()
+        Assert.Contains(Dialogos.Vistos, Function(t) t.Contains("cloud-ca.pem"))
+        Dim market As String = Directory.GetFiles(carpeta, "Minimarket_MU_Marketdb_*.sql").Single()
+        Assert.Single(Directory.GetFiles(carpeta, "Minimarket_MU_mback_*.sql"))
+        Assert.Empty(Directory.GetFiles(carpeta, "Minimarket_MU_web_*.sql"))
+
+        BaseDatos.Valor("Marketdb", "DELETE FROM ventas")
+        archivoElegido = market
+        Dialogos.Respuestas("restaurar el backup seleccionado en la base de datos 'Marketdb (Local)'") = DialogResult.Yes
+        reloj.Start()
+        adm.RestaurarBackupToolStripMenuItem.PerformClick()
+
+        Assert.Contains("restaurado correctamente", Dialogos.Ultimo())
+        Assert.Equal(1820.5D, CDec(BaseDatos.Valor("Marketdb", "SELECT SUM(tot) FROM ventas")))
+    End Sub
+End Class
