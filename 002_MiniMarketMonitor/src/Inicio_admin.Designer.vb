@@ -57,6 +57,7 @@ Partial Class inicio_admin
         BotonesToolStripMenuItem = New ToolStripMenuItem()
         EquiposToolStripMenuItem = New ToolStripMenuItem()
         ConfigToolStripMenuItem = New ToolStripMenuItem()
+        MercadoPagoToolStripMenuItem = New ToolStripMenuItem()
         VersíonToolStripMenuItem = New ToolStripMenuItem()
         contenedor = New Panel()
         Timer1 = New Timer(components)
@@ -271,7 +272,7 @@ Partial Class inicio_admin
         ' 
         ' AjustesToolStripMenuItem
         ' 
-        AjustesToolStripMenuItem.DropDownItems.AddRange(New ToolStripItem() {DatosToolStripMenuItem, FPagoToolStripMenuItem, BotonesToolStripMenuItem, EquiposToolStripMenuItem, ConfigToolStripMenuItem, VersíonToolStripMenuItem})
+        AjustesToolStripMenuItem.DropDownItems.AddRange(New ToolStripItem() {DatosToolStripMenuItem, FPagoToolStripMenuItem, BotonesToolStripMenuItem, EquiposToolStripMenuItem, ConfigToolStripMenuItem, MercadoPagoToolStripMenuItem, VersíonToolStripMenuItem})
         AjustesToolStripMenuItem.Name = "AjustesToolStripMenuItem"
         AjustesToolStripMenuItem.Size = New Size(57, 29)
         AjustesToolStripMenuItem.Text = "Ajustes"
@@ -305,6 +306,12 @@ Partial Class inicio_admin
         ConfigToolStripMenuItem.Name = "ConfigToolStripMenuItem"
         ConfigToolStripMenuItem.Size = New Size(173, 22)
         ConfigToolStripMenuItem.Text = "Config"
+        ' 
+        ' MercadoPagoToolStripMenuItem
+        ' 
+        MercadoPagoToolStripMenuItem.Name = "MercadoPagoToolStripMenuItem"
+        MercadoPagoToolStripMenuItem.Size = New Size(173, 22)
+        MercadoPagoToolStripMenuItem.Text = "Mercado Pago"
         ' 
         ' VersíonToolStripMenuItem
         ' 
@@ -391,6 +398,7 @@ Partial Class inicio_admin
     Friend WithEvents BotonesToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents EquiposToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents ConfigToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents MercadoPagoToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents VersíonToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents PictureBox1 As PictureBox
     Friend WithEvents PromosToolStripMenuItem As ToolStripMenuItem

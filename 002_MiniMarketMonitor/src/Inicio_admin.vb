@@ -219,6 +219,11 @@ Public Class inicio_admin
         AbrirFormulario(New Equipos)
     End Sub
 
+    Private Sub MercadoPagoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles MercadoPagoToolStripMenuItem.Click
+        Call New Lmercadopago().Mp_conf()
+        AbrirFormulario(New Mp_config)
+    End Sub
+
     Private Sub VersíonToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles VersíonToolStripMenuItem.Click
         Version.Show()
 
