@@ -25,13 +25,12 @@ Public Class Cajas
         mssg.Clear()
         Total.Clear()
 
-        ' Both ends cover whole days, from 00:00:00 of the first day through 23:59:59 of the last.
-        Dim desde As String = DateTimePicker1.Value.ToString("yyyy-MM-dd")
-        Dim hasta As String = DateTimePicker2.Value.ToString("yyyy-MM-dd")
-
-        ' Aquí se actualiza la consulta SQL para utilizar el rango de fechas
-        Dim sql As String = "SELECT * FROM cajas WHERE hst >= '" & desde & " 00:00:00' AND hst <= '" & hasta & " 23:59:59'"
-        Dim dt As DataTable = selectdt(sql)
+        ' Both ends cover whole days. hasta holds the closing time as text in the current culture's
+        ' short date and long time (Dcierre.Insertar_caja), so each row's date is read back from it.
+        Dim dt As DataTable = selectdt("SELECT * FROM cajas")
+        For Each fila As DataRow In dt.Select()
+            If CDate(fila("hasta")).Date < DateTimePicker1.Value.Date OrElse CDate(fila("hasta")).Date > DateTimePicker2.Value.Date Then dt.Rows.Remove(fila)
+        Next
 
         If dt.Rows.Count > 0 Then
             DataGridView1.DataSource = dt

@@ -54,6 +54,7 @@ Partial Class Cerrar
         Me.Label6 = New System.Windows.Forms.Label()
         Me.DataGridView4 = New System.Windows.Forms.DataGridView()
         Me.DataGridView3 = New System.Windows.Forms.DataGridView()
+        Me.cancel = New System.Windows.Forms.Button()
         CType(Me.DataGridView10, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.DataGridView9, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.Contado.SuspendLayout()
@@ -503,12 +504,27 @@ Partial Class Cerrar
         Me.DataGridView3.Size = New System.Drawing.Size(261, 260)
         Me.DataGridView3.TabIndex = 381
         '
+        'cancel
+        '
+        Me.cancel.BackColor = System.Drawing.Color.Red
+        Me.cancel.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.cancel.Font = New System.Drawing.Font("Microsoft Sans Serif", 11.25!, System.Drawing.FontStyle.Bold)
+        Me.cancel.ForeColor = System.Drawing.SystemColors.ButtonFace
+        Me.cancel.Location = New System.Drawing.Point(1110, 440)
+        Me.cancel.Margin = New System.Windows.Forms.Padding(4, 3, 4, 3)
+        Me.cancel.Name = "cancel"
+        Me.cancel.Size = New System.Drawing.Size(156, 40)
+        Me.cancel.TabIndex = 406
+        Me.cancel.Text = "Cerrar Turno"
+        Me.cancel.UseVisualStyleBackColor = False
+        '
         'Cerrar
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(7.0!, 15.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(49, Byte), Integer), CType(CType(66, Byte), Integer), CType(CType(82, Byte), Integer))
         Me.ClientSize = New System.Drawing.Size(1366, 590)
+        Me.Controls.Add(Me.cancel)
         Me.Controls.Add(Me.DataGridView10)
         Me.Controls.Add(Me.Label13)
         Me.Controls.Add(Me.Tpag)
@@ -584,4 +600,5 @@ Partial Class Cerrar
     Friend WithEvents Label6 As Windows.Forms.Label
     Friend WithEvents DataGridView4 As Windows.Forms.DataGridView
     Friend WithEvents DataGridView3 As Windows.Forms.DataGridView
+    Friend WithEvents cancel As Windows.Forms.Button
 End Class

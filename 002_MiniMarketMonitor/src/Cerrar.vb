@@ -380,7 +380,7 @@ Public Class Cerrar
     ''' This handler builds the report from the text boxes filled in Load, shows it, and emails it
     ''' when enabled. It then records the closing, closes the form and offers a new shift.
     ''' </summary>
-    Private Sub cancel_Click_1(sender As Object, e As EventArgs)
+    Private Sub cancel_Click_1(sender As Object, e As EventArgs) Handles cancel.Click
         Dim objMail As MailMessage
         Dim objSmtp As SmtpClient
 

@@ -180,7 +180,7 @@ Public Class Ventas
         Try
             ' Ids 1 to 6 are set by the fixed payment buttons, so this list only offers the
             ' remaining methods.
-            Dim sqlv As String = "select * from f_pago where Id > 6 AND forma like '%" & MySqlHelper.EscapeString(serch.Text) & "%'"
+            Dim sqlv As String = "select * from f_pago where Id > 6 AND forma like '%" & MySqlHelper.EscapeString(txtfp.Text) & "%'"
             Dim dt As New Data.DataTable
             dt = Funciones.selectdt(sqlv)
             If dt.Rows.Count > 0 Then
@@ -1118,6 +1118,7 @@ Public Class Ventas
                 ingcod.Focus()
             End If
         End If
+        r.Close()
         totalsum = 0
         For Each row As DataGridViewRow In DgvVen.Rows
             If row.Cells(4).Value IsNot Nothing Then

@@ -83,6 +83,7 @@ Public Class ver_v
         If lf.Read Then
             fp.Text = lf.Item("forma")
         End If
+        lf.Close()
 
         'Subct
         Dim dvp As String = "select * from prod where idv=" & idv
