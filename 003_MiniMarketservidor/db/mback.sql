@@ -157,7 +157,8 @@ INSERT IGNORE INTO maceta (id, hilo, vaso, canasto, paquete, caja, fin, lucky, m
 INSERT IGNORE INTO licencia (Id, blz, pre) VALUES
   (1, 0, NULL);
 
--- SMTP stand-in that listens on 127.0.0.1:2525.
+-- The SMTP stand-in stubs/smtp.py, which ./run starts on 127.0.0.1:2525 (STARTTLS, AUTH with
+-- this account) and which keeps each message in .run/smtp/mail.
 INSERT IGNORE INTO config (id, cuenta, pass, port, host) VALUES
   (1, 'minimarket@localhost', 'smtp_pwd', 2525, '127.0.0.1');
 
