@@ -2,7 +2,8 @@ Imports System.Reflection
 
 ''' <summary>
 ''' Closes every message box a test reaches and records its text, so no modal dialog hangs a run.
-''' A WinForms timer ticks inside the modal loop of the dialog it then closes.
+''' A WinForms timer ticks inside the modal loop of the dialog it then closes. A box closed this
+''' way returns Cancel; one whose text starts with a key of Respuestas gets that answer instead.
 ''' </summary>
 Public Module Dialogos
     Public ReadOnly Vistos As New List(Of String)
