@@ -293,13 +293,16 @@ Public Class Articulo
     End Sub
 
     ''' <summary>
-    ''' cospack and pvp are not read from the boxes here. They hold what cosp_Leave and pv_Leave
-    ''' last parsed, and costo holds what CalcularCostoUnitario last computed. The integer fields
-    ''' take the box text by implicit conversion, so non-numeric text throws.
+    ''' cospack and pvp are read from the pack-cost and price boxes, as cosp_Leave and pv_Leave
+    ''' parse them, so a clicked row saved without visiting those boxes keeps its values. costo
+    ''' holds what CalcularCostoUnitario last computed. The integer fields take the box text by
+    ''' implicit conversion, so non-numeric text throws.
     ''' </summary>
     Private Sub guarda_Click(sender As Object, e As EventArgs) Handles guarda.Click
         arti = cod.Text
         desc = des.Text
+        cospack = HelperMoneda.ParaNumero(cosp.Text)
+        pvp = HelperMoneda.ParaNumero(pv.Text)
         prov = Cbprov.SelectedValue
         fam = CBfam.SelectedValue
         cpack = cp.Text

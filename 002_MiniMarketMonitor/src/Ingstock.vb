@@ -91,6 +91,7 @@ Public Class Ingstock
                 mar = dr("margen")
                 sta = dr("stock")
             End If
+            dr.Close()
             descri.Text = des
             cosp.Text = pp.ToString("C")
             cantp.Text = CStr(cp)

@@ -5,7 +5,7 @@ Imports MySql.Data.MySqlClient
 Public Class Promos
     ''' <summary>
     ''' val selects the save mode: 0 inserts a new promo (set by Button1_Click), 1 updates one (set
-    ''' by editar_Click). guarda_Click and DgvVen_KeyDown read it.
+    ''' by editar_Click). guarda_Click reads it.
     ''' </summary>
     Private id, ide, ido, totpro, IDV, valb, dg, cont, idfam, idfp, idc, puntosa, cmp, ser, fp, val, idp, ida As Integer
     Public su As New DataTable, ul As New DataTable, prod As New DataTable
@@ -482,13 +482,8 @@ Public Class Promos
         If e.KeyCode = 46 AndAlso DgvVen.CurrentRow IsNot Nothing Then ' 46 es el código de Suprimir (Supr)
             Dim result As DialogResult = MessageBox.Show("¿Está seguro que desea eliminar este producto?", "Confirmar", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
 
-            If result = DialogResult.Yes Then
-                If val = 1 Then
-                    Dim codigoarti As Integer = Convert.ToInt32(DgvVen.CurrentRow.Cells(0).Value)
-                    Dim ooart As New Lpromo
-                    ooart.Delete_propromo(codigoarti)
-                End If
-            End If
+            ' Nothing is deleted from promo here: the grid removes the row itself, and guarda_Click
+            ' rewrites the promo's components from the grid.
         End If
     End Sub
 
