@@ -6,10 +6,13 @@ Imports System.Reflection
 ''' </summary>
 Public Module Dialogos
     Public ReadOnly Vistos As New List(Of String)
+    ''' <summary>Answers for the boxes whose text holds the key (e.g. Yes); any other box is closed.</summary>
+    Public ReadOnly Respuestas As New Dictionary(Of String, DialogResult)
     Private reloj As Timer
 
     Public Sub Vigilar()
         Vistos.Clear()
+        Respuestas.Clear()
         If reloj IsNot Nothing Then reloj.Dispose()
         reloj = New Timer With {.Interval = 100}
         AddHandler reloj.Tick, AddressOf Revisar
@@ -20,8 +23,10 @@ Public Module Dialogos
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
             If f.GetType().Name <> "MessageBoxForm" Then Continue For
             Dim campo As FieldInfo = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
-            Vistos.Add(CStr(campo.GetValue(f)))
-            f.Close()
+            Dim texto As String = CStr(campo.GetValue(f))
+            Vistos.Add(texto)
+            Dim clave As String = Respuestas.Keys.FirstOrDefault(Function(k) texto.Contains(k))
+            If clave Is Nothing Then f.Close() Else f.DialogResult = Respuestas(clave)
         Next
     End Sub
 
