@@ -33,7 +33,7 @@ Public Class FormaTests
             Assert.Equal("Cheque", f.tforma.Text)
             f.editarf.PerformClick()
             f.tforma.Text = "Cheque a 30 días"
-            f.trec.Text = "7.5"
+            f.trec.Text = 7.5.ToString()
             f.guardarf.PerformClick()
             Assert.Equal(7L, CLng(BaseDatos.Valor("Marketdb", "SELECT COUNT(*) FROM f_pago")))
             Assert.Equal("Cheque a 30 días", BaseDatos.Valor("Marketdb", "SELECT forma FROM f_pago WHERE Id > 6"))

@@ -14,7 +14,14 @@ Public Module BaseDatos
         Return dir.FullName
     End Function
 
+    ''' <summary>
+    ''' Both databases and Config as on a new install, and Loginp's fields at their defaults, as in a
+    ''' process that has just started.
+    ''' </summary>
     Public Sub Reiniciar()
+        For Each campo In GetType(Conect).Assembly.GetType(GetType(Conect).Namespace & ".Loginp").GetFields()
+            campo.SetValue(Nothing, If(campo.FieldType.IsValueType, Activator.CreateInstance(campo.FieldType), Nothing))
+        Next
         Dim sql As String = Path.Combine(Raiz(), "003_MiniMarketservidor", "db")
         Dim c As New Conect
         c.Conecta()
