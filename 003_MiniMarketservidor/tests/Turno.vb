@@ -119,9 +119,8 @@ Public Module Turno
     ''' <summary>
     ''' Runs an action that ends in Application.Restart. Mono's Restart starts "mono" again on this
     ''' process's command line, which in a test is the xunit runner: MONO_ENV_OPTIONS makes that
-    ''' new mono print its version number and end. The quit messages Application.Exit posts (they
-    ''' come back through the X server) are then taken off the queue for half a second, or they
-    ''' would end the next modal dialog the moment it opens.
+    ''' new mono print its version number and end. The quit messages Application.Exit posts are
+    ''' taken off the queue by Esperas.CerrarFormularios, which each test runs last.
     ''' </summary>
     Public Sub SinReiniciar(accion As Action)
         Dim antes As String = Environment.GetEnvironmentVariable("MONO_ENV_OPTIONS")
@@ -130,10 +129,6 @@ Public Module Turno
             accion()
         Finally
             Environment.SetEnvironmentVariable("MONO_ENV_OPTIONS", antes)
-            For i As Integer = 1 To 10
-                Application.DoEvents()
-                Threading.Thread.Sleep(50)
-            Next
         End Try
     End Sub
 End Module

@@ -51,10 +51,18 @@ Public Module Esperas
         Return Application.OpenForms.OfType(Of T)().FirstOrDefault()
     End Function
 
-    ''' <summary>Closes every form the program left open, so the next test starts with none.</summary>
+    ''' <summary>
+    ''' Closes every form the program left open, then lets the messages still queued run out (the quit
+    ''' that Application.Exit or Restart posts would otherwise end the next test's first dialog), so
+    ''' the next test starts with none.
+    ''' </summary>
     Public Sub CerrarFormularios()
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
             f.Dispose()
+        Next
+        For i As Integer = 1 To 10
+            Application.DoEvents()
+            Threading.Thread.Sleep(50)
         Next
     End Sub
 End Module
