@@ -1,16 +1,7 @@
 Imports System.Reflection
 
 Public Class AjustesTests
-    Implements IDisposable
-
-    Public Sub New()
-        BaseDatos.Reiniciar()
-        Dialogos.Vigilar()
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Esperas.CerrarFormularios()
-    End Sub
+    Inherits Prueba
 
     <Fact>
     Public Sub LaBalanzaGuardadaSeLeeAlArrancarYSigueAlGuardarOtraVez()

@@ -2,17 +2,11 @@
 ''' Articulos > Artículos through the terminal program's Larticulos and Darticulos.
 ''' </summary>
 Public Class ArticulosTests
-    Implements IDisposable
+    Inherits Prueba
 
     Public Sub New()
-        BaseDatos.Reiniciar()
-        Dialogos.Vigilar()
         BaseDatos.Valor("Marketdb", "INSERT INTO proveedores (Id, nom) VALUES (1, 'Distri Norte')")
         BaseDatos.Valor("Marketdb", "INSERT INTO familias (Id, fam) VALUES (1, 'Almacen')")
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Esperas.CerrarFormularios()
     End Sub
 
     Private Shared Function Fila() As String

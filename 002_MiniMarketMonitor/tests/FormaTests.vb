@@ -1,16 +1,7 @@
 Imports System.Reflection
 
 Public Class FormaTests
-    Implements IDisposable
-
-    Public Sub New()
-        BaseDatos.Reiniciar()
-        Dialogos.Vigilar()
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Esperas.CerrarFormularios()
-    End Sub
+    Inherits Prueba
 
     ''' <summary>Picks a row of the grid as a click on it does.</summary>
     Private Shared Sub ElegirFila(f As Forma, fila As Integer)

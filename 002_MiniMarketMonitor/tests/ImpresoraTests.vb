@@ -1,14 +1,5 @@
 Public Class ImpresoraTests
-    Implements IDisposable
-
-    Public Sub New()
-        BaseDatos.Reiniciar()
-        Dialogos.Vigilar()
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Esperas.CerrarFormularios()
-    End Sub
+    Inherits Prueba
 
     <Fact>
     Public Sub LaImpresoraGuardadaVuelveAlIniciarLaTerminal()

@@ -3,11 +3,9 @@
 ''' Darticulos.
 ''' </summary>
 Public Class StockTests
-    Implements IDisposable
+    Inherits Prueba
 
     Public Sub New()
-        BaseDatos.Reiniciar()
-        Dialogos.Vigilar()
         BaseDatos.Valor("Marketdb", "INSERT INTO proveedores (Id, nom) VALUES (1, 'Distri Norte'), (2, 'Lacteos Sur')")
         ' cod, prov, pack cost, units per pack, unit cost, margin, price, stock, minimum, aviso
         BaseDatos.Valor("Marketdb", "INSERT INTO articulos (cod, fam, des, prov, costo_p, can_pack, costo, margen, pvp, stock, minimo, aviso) VALUES " &
@@ -15,10 +13,6 @@ Public Class StockTests
                         "('A2', 1, 'Arroz', 1, 4800, 12, 400, 25, 500, 2, 5, 0), " &
                         "('A3', 1, 'Yerba', 1, 12000, 12, 1000, 25, 1300, 40, 5, 1), " &
                         "('B1', 1, 'Leche', 2, 1200, 12, 100, 30, 130, 1, 5, 1)")
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Esperas.CerrarFormularios()
     End Sub
 
     Private Shared Function Stock(cod As String) As Decimal

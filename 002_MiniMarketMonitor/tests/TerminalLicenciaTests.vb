@@ -3,25 +3,15 @@ Imports System.Reflection
 ' The terminal on a system whose first-run screens are done. The licence server refuses (no
 ' cloud-ca.pem), as it does for every run.
 Public Class TerminalLicenciaTests
-    Implements IDisposable
+    Inherits Prueba
 
     Public Sub New()
-        BaseDatos.Reiniciar()
-        Dialogos.Vigilar()
         Call New Dlicencia().iniciado()
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Esperas.CerrarFormularios()
     End Sub
 
     ' Starts the terminal and lets it run until it shows Login or closes the splash.
     Private Shared Function Arrancar() As Login
-        Loginp.ok = 0
-        Dim s As New SplashForm
-        s.Show()
-        Esperas.Esperar(Function() s.IsDisposed OrElse Esperas.Abierto(Of Login)() IsNot Nothing)
-        Dim l As Login = Esperas.Abierto(Of Login)()
+        Dim l As Login = IniciarPrograma()
         If l IsNot Nothing Then l.Close()
         Return l
     End Function

@@ -1,17 +1,8 @@
 Public Class TerminalTests
-    Implements IDisposable
+    Inherits Prueba
 
     Private estadoBusqueda, estadoPrueba As String
     Private duracionBusqueda As TimeSpan
-
-    Public Sub New()
-        BaseDatos.Reiniciar()
-        Dialogos.Vigilar()
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Esperas.CerrarFormularios()
-    End Sub
 
     ''' <summary>
     ''' What the server program's first start leaves, through the same statements it runs: the

@@ -1,24 +1,11 @@
 Imports System.Reflection
 
 Public Class AjustesTests
-    Implements IDisposable
-
-    Public Sub New()
-        BaseDatos.Reiniciar()
-        Dialogos.Vigilar()
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Esperas.CerrarFormularios()
-    End Sub
+    Inherits Prueba
 
     ''' <summary>Starts the program as its menu entry does and waits for the login form.</summary>
     Private Shared Sub Arrancar()
-        Loginp.ok = 0
-        Loginp.serverok = 0
-        Dim s As New SplashForm
-        s.Show()
-        Esperas.Esperar(Function() Esperas.Abierto(Of Login)() IsNot Nothing)
+        IniciarPrograma()
         Esperas.CerrarFormularios()
     End Sub
 

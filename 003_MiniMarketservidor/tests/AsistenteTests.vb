@@ -1,19 +1,17 @@
 Imports System.IO
 
 Public Class AsistenteTests
-    Implements IDisposable
+    Inherits Prueba
 
     ' The powershell stand-in records each script ConfigurarRedLocal gives it in this file.
     Private ReadOnly registroPowershell As String = Path.Combine(Path.GetTempPath(), "mm-ps-" & Guid.NewGuid().ToString("N") & ".log")
 
     Public Sub New()
-        BaseDatos.Reiniciar()
-        Dialogos.Vigilar()
         Environment.SetEnvironmentVariable("MM_PS_LOG", registroPowershell)
     End Sub
 
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Esperas.CerrarFormularios()
+    Public Overrides Sub Dispose()
+        MyBase.Dispose()
         Environment.SetEnvironmentVariable("MM_PS_LOG", Nothing)
         File.Delete(registroPowershell)
     End Sub
@@ -21,16 +19,7 @@ Public Class AsistenteTests
     ''' <summary>Starts the program as its exe does, logs in and returns the main window.</summary>
     Private Shared Function Entrar(usuario As String, clave As String) As inicio_admin
         Esperas.CerrarFormularios()
-        Loginp.ok = 0
-        Loginp.serverok = 0
-        Call New SplashForm().Show()
-        Esperas.Esperar(Function() Esperas.Abierto(Of Login)() IsNot Nothing)
-        Dim l As Login = Esperas.Abierto(Of Login)()
-        l.usertxt.Text = usuario
-        l.passtxt.Text = clave
-        l.entrar.PerformClick()
-        Esperas.Esperar(Function() Esperas.Abierto(Of inicio_admin)() IsNot Nothing)
-        Return Esperas.Abierto(Of inicio_admin)()
+        Return EntrarComo(usuario, clave)
     End Function
 
     <Fact>

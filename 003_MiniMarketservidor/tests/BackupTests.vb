@@ -2,37 +2,26 @@ Imports System.IO
 Imports System.Reflection
 
 Public Class BackupTests
-    Implements IDisposable
+    Inherits Prueba
 
     Private ReadOnly carpeta As String = Path.Combine(Path.GetTempPath(), "mm_backup_" & Guid.NewGuid().ToString("N"))
     Private archivoElegido As String
     Private WithEvents reloj As New Timer With {.Interval = 100}
 
     Public Sub New()
-        BaseDatos.Reiniciar()
-        Dialogos.Vigilar()
         Directory.CreateDirectory(carpeta)
     End Sub
 
-    Public Sub Dispose() Implements IDisposable.Dispose
+    Public Overrides Sub Dispose()
         reloj.Dispose()
-        Esperas.CerrarFormularios()
+        MyBase.Dispose()
         Directory.Delete(carpeta, True)
     End Sub
 
     ' Logs in as the administrator the way a user does, so the shared connections are in the
     ' state the program leaves them in.
     Private Shared Function Entrar() As inicio_admin
-        Loginp.ok = 0
-        Loginp.serverok = 0
-        Call New SplashForm().Show()
-        Esperas.Esperar(Function() Esperas.Abierto(Of Login)() IsNot Nothing)
-        Dim l As Login = Esperas.Abierto(Of Login)()
-        l.usertxt.Text = "admin"
-        l.passtxt.Text = "1234"
-        l.entrar.PerformClick()
-        Esperas.Esperar(Function() Esperas.Abierto(Of inicio_admin)() IsNot Nothing)
-        Return Esperas.Abierto(Of inicio_admin)()
+        Return EntrarComo("admin", "1234")
     End Function
 
     ' Types the chosen file into the open-file dialog and presses Open, as a user would.

@@ -2,17 +2,11 @@ Imports System.IO
 Imports System.Text
 
 Public Class CierreTests
-    Implements IDisposable
+    Inherits Prueba
 
     Public Sub New()
-        BaseDatos.Reiniciar()
-        Dialogos.Vigilar()
         Turno.Articulo("A1", "Leche", 1000, 50)
         Call New Lclientes().Insertar_cli("Juan Perez", "555", 1)
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Esperas.CerrarFormularios()
     End Sub
 
     ''' <summary>The messages the SMTP stand-in (stubs/smtp.py) kept, as received.</summary>

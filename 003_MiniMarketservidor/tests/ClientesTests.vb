@@ -3,16 +3,10 @@
 ''' Lclientes, Lpagos and Dpagos.
 ''' </summary>
 Public Class ClientesTests
-    Implements IDisposable
+    Inherits Prueba
 
     Public Sub New()
-        BaseDatos.Reiniciar()
-        Dialogos.Vigilar()
         Loginp.id = 1
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Esperas.CerrarFormularios()
     End Sub
 
     Private Shared Function Abrir(Of T As {Form, New})() As T

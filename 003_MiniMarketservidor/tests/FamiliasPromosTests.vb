@@ -3,16 +3,7 @@
 ''' Lfamilia, Lpromo, Dpromo and Darticulos.
 ''' </summary>
 Public Class FamiliasPromosTests
-    Implements IDisposable
-
-    Public Sub New()
-        BaseDatos.Reiniciar()
-        Dialogos.Vigilar()
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Esperas.CerrarFormularios()
-    End Sub
+    Inherits Prueba
 
     Private Shared Function Valor(sql As String) As String
         Return Convert.ToString(BaseDatos.Valor("Marketdb", sql))

@@ -1,27 +1,9 @@
 Public Class InicioTests
-    Implements IDisposable
-
-    Public Sub New()
-        BaseDatos.Reiniciar()
-        Dialogos.Vigilar()
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Esperas.CerrarFormularios()
-    End Sub
-
-    Private Shared Function Arrancar() As Login
-        Loginp.ok = 0
-        Loginp.serverok = 0
-        Dim s As New SplashForm
-        s.Show()
-        Esperas.Esperar(Function() Esperas.Abierto(Of Login)() IsNot Nothing)
-        Return Esperas.Abierto(Of Login)()
-    End Function
+    Inherits Prueba
 
     <Fact>
     Public Sub ElPrimerInicioEscribeLaPruebaRegistraElServidorYAbreLogin()
-        Arrancar()
+        IniciarPrograma()
         Dim metro As String = Funciones.Descifrar(CStr(BaseDatos.Valor("mback", "SELECT metro FROM maceta WHERE id=1")))
         Assert.Equal(Date.Today.AddDays(30).ToString("dd/MM/yyyy"), metro)
         Assert.Equal("1", Funciones.Descifrar(CStr(BaseDatos.Valor("mback", "SELECT mozo FROM nucleo"))))
@@ -30,7 +12,7 @@ Public Class InicioTests
 
     <Fact>
     Public Sub LoginAceptaAlAdministradorYRechazaUnaClaveErronea()
-        Dim l As Login = Arrancar()
+        Dim l As Login = IniciarPrograma()
         l.usertxt.Text = "admin"
         l.passtxt.Text = "mala"
         l.entrar.PerformClick()

@@ -2,25 +2,11 @@
 ' starts from the first start's own trial and server row; the licence server refuses (no
 ' cloud-ca.pem), as it does for every run.
 Public Class LicenciaAvisoTests
-    Implements IDisposable
-
-    Public Sub New()
-        BaseDatos.Reiniciar()
-        Dialogos.Vigilar()
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Esperas.CerrarFormularios()
-    End Sub
+    Inherits Prueba
 
     ' Starts the program and lets it run until it shows Login or closes the splash.
     Private Shared Function Arrancar() As Login
-        Loginp.ok = 0
-        Loginp.serverok = 0
-        Dim s As New SplashForm
-        s.Show()
-        Esperas.Esperar(Function() s.IsDisposed OrElse Esperas.Abierto(Of Login)() IsNot Nothing)
-        Dim l As Login = Esperas.Abierto(Of Login)()
+        Dim l As Login = IniciarPrograma()
         If l IsNot Nothing Then l.Close()
         Return l
     End Function

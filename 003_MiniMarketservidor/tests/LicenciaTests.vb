@@ -1,14 +1,5 @@
 Public Class LicenciaTests
-    Implements IDisposable
-
-    Public Sub New()
-        BaseDatos.Reiniciar()
-        Dialogos.Vigilar()
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Esperas.CerrarFormularios()
-    End Sub
+    Inherits Prueba
 
     Private Shared Function Maceta(columna As String) As String
         Return Funciones.Descifrar(CStr(BaseDatos.Valor("mback", "SELECT " & columna & " FROM maceta WHERE id=1")))
@@ -49,10 +40,7 @@ Public Class LicenciaTests
 
     <Fact>
     Public Sub LaConsultaRechazadaAlServidorDeLicenciasCuentaUnIntentoQueNoSeRepiteAntesDeTresHoras()
-        Loginp.ok = 0
-        Loginp.serverok = 0
-        Call New SplashForm().Show()
-        Esperas.Esperar(Function() Esperas.Abierto(Of Login)() IsNot Nothing)
+        IniciarPrograma()
         Assert.Equal(0L, CLng(BaseDatos.Valor("mback", "SELECT COUNT(*) FROM intentos")))
 
         Dim l As Login = Esperas.Abierto(Of Login)()

@@ -2,16 +2,7 @@ Imports System.IO
 Imports AspNetCore.Reporting
 
 Public Class TicketTests
-    Implements IDisposable
-
-    Public Sub New()
-        BaseDatos.Reiniciar()
-        Dialogos.Vigilar()
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Esperas.CerrarFormularios()
-    End Sub
+    Inherits Prueba
 
     ''' <summary>Prints the sale and waits for the PDF printer (./run's CUPS queue PDF) to write it.</summary>
     Private Shared Function Imprimir(idVenta As Integer) As String

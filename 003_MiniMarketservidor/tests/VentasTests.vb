@@ -1,15 +1,9 @@
 Public Class VentasTests
-    Implements IDisposable
+    Inherits Prueba
 
     Public Sub New()
-        BaseDatos.Reiniciar()
-        Dialogos.Vigilar()
         Turno.Articulo("A1", "Leche", 1000, 50)
         Turno.Articulo("A2", "Pan", 500, 30)
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Esperas.CerrarFormularios()
     End Sub
 
     <Fact>

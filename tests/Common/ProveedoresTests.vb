@@ -3,16 +3,7 @@
 ''' are saved in their own columns and shown back in their own boxes.
 ''' </summary>
 Public Class ProveedoresTests
-    Implements IDisposable
-
-    Public Sub New()
-        BaseDatos.Reiniciar()
-        Dialogos.Vigilar()
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Esperas.CerrarFormularios()
-    End Sub
+    Inherits Prueba
 
     <Fact>
     Public Sub UnProveedorSeGuardaSeEditaYSeMuestraTalComoSeEscribio()

@@ -1,16 +1,7 @@
 Imports System.Reflection
 
 Public Class VendedoresTests
-    Implements IDisposable
-
-    Public Sub New()
-        BaseDatos.Reiniciar()
-        Dialogos.Vigilar()
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Esperas.CerrarFormularios()
-    End Sub
+    Inherits Prueba
 
     ''' <summary>Clicks a grid row as the user does: the row becomes current, then the grid's Click runs.</summary>
     Friend Shared Sub ClicEnFila(grilla As DataGridView, fila As Integer)
