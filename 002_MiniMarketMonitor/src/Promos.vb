@@ -610,8 +610,9 @@ Public Class Promos
         Label11.Text = totalsum.ToString("C")
     End Sub
 
-    Private Sub DgvVen_UserDeletedRow(sender As Object, e As DataGridViewRowEventArgs) Handles DgvVen.UserDeletedRow
+    Private Sub DgvVen_RowsRemoved(sender As Object, e As DataGridViewRowsRemovedEventArgs) Handles DgvVen.RowsRemoved
         ' Runs after the grid has removed the row, so the totals cover only the remaining rows.
+        ' RowsRemoved, not UserDeletedRow: Mono's grid removes a row on Delete without raising that.
         totalcos = 0
         totalsum = 0
         For Each row2 As DataGridViewRow In DgvVen.Rows

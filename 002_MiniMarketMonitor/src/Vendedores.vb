@@ -238,9 +238,10 @@ Public Class Vendedores
         Dim d As DataTable
         d = New DataTable
         d = selectdt(str)    ' obetener todos los registros
+        ' Bound even when empty, so a seller with none unpaid does not keep the previous one's list.
+        DataGridView2.DataSource = d
         If d.Rows.Count > 0 Then
             With DataGridView2
-                .DataSource = d
                 'ajustar las columnas
                 Dim est2 As New EstiloDatagrid(DataGridView2)
 

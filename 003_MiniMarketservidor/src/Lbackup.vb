@@ -50,7 +50,8 @@ Public Class Lbackup
 
         ' Si aún no hay ruta, pedir al usuario la primera vez
         If String.IsNullOrEmpty(pathDestino) Then
-            Dim pathDefault As String = "C:\Backup_Sistemas"
+            ' C:\Backup_Sistemas on Windows; elsewhere a drive letter is no path, so a folder in the home.
+            Dim pathDefault As String = If(Path.DirectorySeparatorChar = "\"c, "C:\Backup_Sistemas", Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Personal), "Backup_Sistemas"))
             Try
                 ' Failure to create the default folder is ignored; the dialog still opens.
                 Directory.CreateDirectory(pathDefault)

@@ -24,11 +24,16 @@ Public Class BackupTests
         Return EntrarComo("admin", "1234")
     End Function
 
-    ' Types the chosen file into the open-file dialog and presses Open, as a user would.
+    ' Types the chosen file into the open-file dialog and presses Open, as a user would; in the
+    ' folder dialog, presses OK on the folder it proposes.
     Private Sub reloj_Tick(sender As Object, e As EventArgs) Handles reloj.Tick
         Dim dlg As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.GetType().Name = "DialogForm")
         If dlg Is Nothing OrElse Not dlg.Visible Then Exit Sub
         Dim fd As Object = dlg.GetType().GetField("owner", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dlg)
+        If TypeOf fd Is FolderBrowserDialog Then
+            CType(GetType(FolderBrowserDialog).GetField("okButton", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(fd), Button).PerformClick()
+            Exit Sub
+        End If
         Dim campo = Function(n As String) GetType(FileDialog).GetField(n, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(fd)
         CType(campo("fileNameComboBox"), ComboBox).Text = archivoElegido
         CType(campo("openSaveButton"), Button).PerformClick()
@@ -43,6 +48,16 @@ Public Class BackupTests
         cmd.Parameters.AddWithValue("?", Funciones.Cifrar(ruta))
         cmd.ExecuteNonQuery()
         c.Dconm()
+    End Sub
+
+    <Fact>
+    Public Sub EnUnaInstalacionNuevaLaCarpetaPropuestaExisteYRecibeLosBackups()
+        Dim adm As inicio_admin = Entrar()
+        reloj.Start()
+        adm.GenerarBackupToolStripMenuItem.PerformClick()
+        Assert.Single(Directory.GetFiles(Loginp.pathfot, "Minimarket_MU_Marketdb_*.sql"))
+        Assert.Single(Directory.GetFiles(Loginp.pathfot, "Minimarket_MU_mback_*.sql"))
+        Assert.Empty(Directory.GetDirectories(Application.StartupPath, "C:*"))
     End Sub
 
     <Fact>

@@ -50,7 +50,7 @@ Public Class FamiliasPromosTests
         Assert.Equal("0|250.00|300.00", Valor("SELECT CONCAT(fam, '|', costo, '|', pvp) FROM articulos WHERE cod='P1'"))
         Assert.Equal("7790000000012:1,779001:2", Valor("SELECT GROUP_CONCAT(cod, ':', can ORDER BY cod) FROM promo WHERE idp='P1'"))
 
-        ' Editing: the sugar row is dropped with the Delete key, and saving keeps the rest.
+        ' Editing: the sugar row is dropped with the Delete key, and saving keeps the rest at their cost.
         AbrirPromo(p, "P1")
         Assert.Equal(2, p.DgvVen.Rows.Count)
         p.editar.PerformClick()
@@ -60,6 +60,7 @@ Public Class FamiliasPromosTests
         Assert.Equal(1, p.DgvVen.Rows.Count)
         p.guarda.PerformClick()
         Assert.Equal("779001:2", Valor("SELECT GROUP_CONCAT(cod, ':', can) FROM promo WHERE idp='P1'"))
+        Assert.Equal(200D, CDec(BaseDatos.Valor("Marketdb", "SELECT costo FROM articulos WHERE cod='P1'")))
 
         Dialogos.Respuestas("eliminar esta Promo") = DialogResult.Yes
         AbrirPromo(p, "P1").Button2.PerformClick()

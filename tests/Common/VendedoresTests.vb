@@ -44,4 +44,19 @@ Public Class VendedoresTests
         Call New Lvendedor().Update_pass(id)
         Assert.Equal("1234", CStr(BaseDatos.Valor("mback", "SELECT passw FROM vendedores WHERE Id=" & id)))
     End Sub
+
+    <Fact>
+    Public Sub UnVendedorSinRetirosImpagosMuestraUnaListaVaciaTrasOtroQueLosTiene()
+        BaseDatos.Valor("mback", "INSERT INTO vendedores (Id, nom, usua, passw, nivel) VALUES (2, 'Marta Gomez', 'marta', '1234', 2)")
+        BaseDatos.Valor("Marketdb", "INSERT INTO tickets (idv, para, conc, imp) VALUES (1, 1, 'Adelanto', 1500.50), (1, 1, 'Vale', 250)")
+        Dim f As New Vendedores
+        f.Show()
+        ClicEnFila(f.DataGridView1, 0)
+        Assert.Equal(1750.5D.ToString("C"), f.Totcc.Text)
+
+        ClicEnFila(f.DataGridView1, 1)
+        Assert.Equal("Tickets de : Marta Gomez", f.Label7.Text)
+        Assert.Empty(f.DataGridView2.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow))
+        Assert.Equal(0D.ToString("C"), f.Totcc.Text)
+    End Sub
 End Class
