@@ -116,7 +116,11 @@ Public Class Ajustes
         openFileDialog.Filter = "Archivos de imagen|*.jpg;*.jpeg;*.png"
 
         If openFileDialog.ShowDialog() = DialogResult.OK Then
-            PictureBox1.Image = Image.FromFile(openFileDialog.FileName)
+            Dim anterior As Image = PictureBox1.Image
+            Using img As Image = Image.FromFile(openFileDialog.FileName)
+                PictureBox1.Image = New Bitmap(img)
+            End Using
+            If anterior IsNot Nothing Then anterior.Dispose()
             rutaImagenSeleccionada = openFileDialog.FileName
         End If
     End Sub
