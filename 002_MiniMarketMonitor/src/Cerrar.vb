@@ -37,8 +37,6 @@ Public Class Cerrar
 
             ' Asignar la consulta al DataGridView
             Dim dtResumenCobros As DataTable = selectdt(consultaResumenCobros)
-            ' The styling below runs outside this Try and indexes Columns(0) and Columns(1), so it
-            ' needs this binding to have produced two columns.
             DataGridView3.DataSource = dtResumenCobros
 
         Catch ex As Exception
@@ -51,11 +49,13 @@ Public Class Cerrar
         DataGridView3.RowsDefaultCellStyle.BackColor = Color.LightBlue
         DataGridView3.AlternatingRowsDefaultCellStyle.BackColor = Color.LightGray
         DataGridView3.SelectionMode = DataGridViewSelectionMode.CellSelect
-        DataGridView3.Columns(0).Width = 120
-        DataGridView3.Columns(1).Width = 120
-        DataGridView3.Columns(0).HeaderText = "F. Pago"              ' Título para la forma de pago
-        DataGridView3.Columns(1).HeaderText = "Total"          ' Título para la suma total
-        DataGridView3.Columns(1).DefaultCellStyle.Format = "C2" ' Formatea el total como moneda
+        If DataGridView3.Columns.Count > 1 Then
+            DataGridView3.Columns(0).Width = 120
+            DataGridView3.Columns(1).Width = 120
+            DataGridView3.Columns(0).HeaderText = "F. Pago"              ' Título para la forma de pago
+            DataGridView3.Columns(1).HeaderText = "Total"          ' Título para la suma total
+            DataGridView3.Columns(1).DefaultCellStyle.Format = "C2" ' Formatea el total como moneda
+        End If
 
 
         ' Muestra la suma total en el control "totalv"
@@ -357,10 +357,10 @@ Public Class Cerrar
 
         ' inverguer signos
         tpc = -tpc
-        ' Pagos shows minus all payments, but contado2 subtracts only tpc. For example, payments
-        ' of 100 (column 5 = 1) and 40 (other) show Pagos as -140 and take 100 off tcaja.
+        ' Pagos shows minus the payments in tpc, the same amount contado2 subtracts. For example,
+        ' payments of 100 (column 5 = 1) and 40 (other) show Pagos as -100 and take 100 off tcaja.
         Tpag.Text = totpag.ToString("C")
-        tpg = -totpag
+        tpg = tpc
         Pagos.Text = tpg.ToString("C")
 
         totalt.Text = ttickets.ToString("C") 'Formatea el número como moneda
@@ -479,20 +479,22 @@ Public Class Cerrar
                 .EnableSsl = True
                 .Port = port
                 .Host = host
-                ' Send runs right after this, outside the Try below. If it throws, the handler
-                ' exits before the closing is recorded.
+                ' Send runs inside the Try below. If it throws, the error is shown and the
+                ' closing is still recorded.
                 .Credentials = New NetworkCredential(email, pass)
-                ' Enviamos el mensaje
-                objSmtp.Send(objMail)
-
-                ' Mostramos un mensaje de confirmación
                 Try
+                    ' Enviamos el mensaje
+                    objSmtp.Send(objMail)
+
+                    ' Mostramos un mensaje de confirmación
                     MessageBox.Show("El cierre de Caja ha sido enviado por email.", "Correo enviado", MessageBoxButtons.OK)
                 Catch ex As Exception
                     MessageBox.Show("Error: " & ex.Message, "Error al enviar correo", MessageBoxButtons.OK)
                 End Try
             End With
         End If
+        objMail.Dispose()
+        objSmtp.Dispose()
 
         Dim li As New Lcierre
         ' This stores the total of all payment methods together with the full report text.

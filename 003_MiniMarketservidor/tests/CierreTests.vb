@@ -51,6 +51,25 @@ Public Class CierreTests
         Assert.True(m.IsDisposed)
     End Sub
 
+    ' A mail server that cannot be reached shows its error, and the closing is still recorded.
+    <Fact>
+    Public Sub SiElCorreoNoSePuedeEnviarElCierreIgualSeRegistra()
+        Call New Ldatos().new_dat("Almacen", "Calle 1", "Rosario", "RI", "dueno@tienda.local")
+        BaseDatos.Valor("mback", "UPDATE config SET port=1")
+        Dim m As inicio_admin = Turno.Abrir()
+        Loginp.ema = 1
+
+        m.CerrarTurnoToolStripMenuItem.PerformClick()
+        Dim c As Cerrar = Turno.Pantalla(Of Cerrar)(m)
+        Dialogos.Respuestas("Ingreso nuevo Turno?") = DialogResult.Yes
+        Turno.SinReiniciar(Sub() c.cancel.PerformClick())
+
+        Assert.StartsWith("Error: ", Dialogos.Vistos(1))
+        Assert.Equal("El Cierre de caja se registro con EXITO", Dialogos.Vistos(2))
+        Assert.Equal(1L, CLng(BaseDatos.Valor("Marketdb", "SELECT COUNT(*) FROM cajas")))
+        Assert.Equal(0L, CLng(BaseDatos.Valor("Marketdb", "SELECT COUNT(*) FROM logueos WHERE cerrado=0")))
+    End Sub
+
     ' Cash in the drawer: cash sales and cash payments on account in, withdrawals (tickets) and
     ' cash payments out; other methods and what came before the shift began stay out.
     <Fact>
@@ -81,7 +100,7 @@ Public Class CierreTests
         Assert.Equal(1000.ToString("C"), c.vcont.Text)
         Assert.Equal(200.ToString("C"), c.pcont.Text)
         Assert.Equal((-300).ToString("C"), c.tcont.Text)
-        Assert.Equal((-500).ToString("C"), c.Pagos.Text)
+        Assert.Equal((-400).ToString("C"), c.Pagos.Text)
         Assert.Equal(500.ToString("C"), c.tcaja.Text)
     End Sub
 
