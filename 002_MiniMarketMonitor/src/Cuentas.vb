@@ -196,6 +196,7 @@ Public Class Cuentas
             Dgvpro.Columns(7).HeaderText = "Importe"
             Dgvpro.Columns(7).DefaultCellStyle.Format = "C2"
         Else
+            Dgvpro.DataSource = Nothing
             MessageBox.Show("No Existen Ventas aún.")
         End If
         DgvCli.Enabled = True
@@ -230,8 +231,8 @@ Public Class Cuentas
         End If
         ' The reader is closed before leaving, even when it returned no row.
         rec.Close()
-        ' tap.Text is converted to a number implicitly, so text that is not numeric throws here.
-        totmix = tap.Text
+        ' tap.Text is converted to a number; text that is not numeric gives 0, so saving stays off.
+        Double.TryParse(tap.Text, totmix)
         If pago = 0 Then
             totcob.Text = totmix.ToString("C")
             resto = saldo - totmix
@@ -313,6 +314,10 @@ Public Class Cuentas
         Label5.Text = saldo.ToString("C")
         Dgvpro.Enabled = False
         Panelpago.Visible = False
+    End Sub
+
+    Private Sub tap_TextChanged(sender As Object, e As EventArgs) Handles tap.TextChanged
+        Button2.Enabled = False
     End Sub
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click

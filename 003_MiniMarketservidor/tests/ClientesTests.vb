@@ -55,6 +55,11 @@ Public Class ClientesTests
         Eventos.Elegir(q.fpvm, 4)
         Assert.Equal(1100.0.ToString("C"), q.totcob.Text)
         Assert.Equal(500.0.ToString("C"), q.Lsa.Text)
+        ' A corrected amount is not saved until the method is picked again and the totals follow it.
+        q.tap.Text = "800"
+        Assert.False(q.Button2.Enabled)
+        q.tap.Text = "1000"
+        Eventos.Elegir(q.fpvm, 4)
         q.Button2.PerformClick()
 
         Assert.Equal("1000.00|4|1", BaseDatos.Valor("Marketdb", "SELECT CONCAT(tot, '|', fp, '|', idv) FROM pagoscc WHERE idc=" & id))
