@@ -319,7 +319,7 @@ Public Class Darticulos
         Finally
             Dconx()
         End Try
-            Return True
+            Return False
     End Function
 
     '////////////////////////////////////////////////////////////////////
@@ -346,7 +346,7 @@ Public Class Darticulos
         Finally
             Dconx()
         End Try
-            Return True
+            Return False
     End Function
 
     ''' <summary>
@@ -376,7 +376,7 @@ Public Class Darticulos
         Finally
             Dconx()
         End Try
-            Return True
+            Return False
     End Function
 
     ''' <summary>
@@ -440,7 +440,7 @@ Public Class Darticulos
         Finally
             Dconx()
         End Try
-        Return True
+        Return False
     End Function
 
     ''' <summary>
