@@ -90,49 +90,56 @@ Public Class Dpromo
 
     Public Function Update_propromo(ByVal dor As Dpromo) As Boolean
         Conectax(False)
-        Dim consult As String = "UPDATE promo SET idp=@idp, cod=@cod, can=@can WHERE id=@id"
-        Using comm As New MySqlCommand(consult, connx)
-            comm.Parameters.AddWithValue("@id", IdValor)
-            comm.Parameters.AddWithValue("@idp", IdpValor)
-            comm.Parameters.AddWithValue("@cod", ArtValor)
-            comm.Parameters.AddWithValue("@can", CanValor)
-            Dim rowsAffected As Integer = comm.ExecuteNonQuery()
-            If rowsAffected > 0 Then
-                Dconx()
-                Return True
-            End If
-        End Using
-        Dconx()
+        Try
+            Dim consult As String = "UPDATE promo SET idp=@idp, cod=@cod, can=@can WHERE id=@id"
+            Using comm As New MySqlCommand(consult, connx)
+                comm.Parameters.AddWithValue("@id", IdValor)
+                comm.Parameters.AddWithValue("@idp", IdpValor)
+                comm.Parameters.AddWithValue("@cod", ArtValor)
+                comm.Parameters.AddWithValue("@can", CanValor)
+                Dim rowsAffected As Integer = comm.ExecuteNonQuery()
+                If rowsAffected > 0 Then
+                    Return True
+                End If
+            End Using
+        Finally
+            Dconx()
+        End Try
         Return False
     End Function
 
     Public Function Delete_propromo(ByVal dor As Dpromo) As Boolean
         Conectax(False)
-        Dim consult As String = "DELETE FROM promo WHERE idp = @id"
-        Using comm As New MySqlCommand(consult, connx)
-            comm.Parameters.AddWithValue("@id", IdpValor)
-            Dim rowsAffected As Integer = comm.ExecuteNonQuery()
-            If rowsAffected > 0 Then
-                Dconx()
-                Return True
-            End If
-        End Using
-        Dconx()
+        Try
+            Dim consult As String = "DELETE FROM promo WHERE idp = @id"
+            Using comm As New MySqlCommand(consult, connx)
+                comm.Parameters.AddWithValue("@id", IdpValor)
+                Dim rowsAffected As Integer = comm.ExecuteNonQuery()
+                If rowsAffected > 0 Then
+                    Return True
+                End If
+            End Using
+        Finally
+            Dconx()
+        End Try
         Return False
     End Function
 
     Public Function Del_promo(ByVal dor As Dpromo) As Boolean
         Conectax(False)
-        Dim consult As String = "DELETE FROM articulos WHERE cod = @cod"
-        Using comm As New MySqlCommand(consult, connx)
-            comm.Parameters.AddWithValue("@cod", IdpValor)
-            Dim rowsAffected As Integer = comm.ExecuteNonQuery()
-            If rowsAffected > 0 Then
-                MessageBox.Show("La promo se ha Eliminado con éxito")
-                Return True
-            End If
-        End Using
-        Dconx()
+        Try
+            Dim consult As String = "DELETE FROM articulos WHERE cod = @cod"
+            Using comm As New MySqlCommand(consult, connx)
+                comm.Parameters.AddWithValue("@cod", IdpValor)
+                Dim rowsAffected As Integer = comm.ExecuteNonQuery()
+                If rowsAffected > 0 Then
+                    MessageBox.Show("La promo se ha Eliminado con éxito")
+                    Return True
+                End If
+            End Using
+        Finally
+            Dconx()
+        End Try
         Return False
     End Function
 
