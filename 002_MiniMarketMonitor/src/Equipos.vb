@@ -38,6 +38,9 @@ Public Class Equipos
     Private Sub DataGridView1_Click(sender As Object, e As EventArgs) Handles DataGridView1.Click
         ' Columns are read by position: 0 id, 2 computer name, 3 enabled flag (0 or 1), 4 server
         ' flag.
+        If DataGridView1.CurrentRow Is Nothing Then
+            Exit Sub
+        End If
         Dim filact As Int32 = DataGridView1.CurrentRow.Index
         ide = DataGridView1.Item(0, filact).Value
         equipo.Text = DataGridView1.Item(2, filact).Value
