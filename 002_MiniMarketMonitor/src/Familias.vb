@@ -129,11 +129,11 @@ Public Class Familias
         Me.DataGridView2.Focus()
         '---------------------------------------botones
         Me.nuevaf.Visible = True
-        Me.editarf.Visible = True
+        Me.editarf.Visible = False
         Me.guardarf.Visible = False
         Me.cancelarf.Visible = False
         Me.nuevaf.Enabled = True
-        Me.editarf.Enabled = True
+        Me.editarf.Enabled = False
         Me.cont.Enabled = False
     End Sub
 
