@@ -193,6 +193,7 @@ Public Class Inicio
 
     Private Async Function BuscarServidorAsync() As Task
         btnBuscar.Enabled = False
+        btnTest.Enabled = False
         ' While the list is cleared SelectedItem is Nothing, and the selection handler ignores
         ' that.
         lstServidores.Items.Clear()
@@ -204,8 +205,9 @@ Public Class Inicio
         ' Ejecutar búsqueda en segundo plano
         Dim servidoresEncontrados = Await Task.Run(Function() BuscarServidoresEnRed())
 
-        ' The button is re-enabled after the await whether or not anything was found.
+        ' The buttons are re-enabled after the await whether or not anything was found.
         btnBuscar.Enabled = True
+        btnTest.Enabled = True
 
         ' This check keeps the SelectedIndex = 0 below from running on an empty list.
         If servidoresEncontrados.Count = 0 Then
