@@ -89,10 +89,12 @@ Public Class inicio_admin
     End Sub
 
     Sub AbrirFormulario(ByVal frmhijo As Object)
-        ' Only the first control is detached. The container holds at most one child as long as
+        ' Only the first control is detached and disposed. The container holds at most one child as long as
         ' every child is added through this method.
         If contenedor.Controls.Count > 0 Then
+            Dim anterior As Control = contenedor.Controls(0)
             contenedor.Controls.RemoveAt(0)
+            anterior.Dispose()
         End If
         ' Any argument that is not a Form throws here.
         Dim hijo = CType(frmhijo, Form)
