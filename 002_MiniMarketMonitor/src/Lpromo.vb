@@ -18,7 +18,7 @@ Public Class Lpromo
     Public Function Update_propromo(ByVal id As String, ByVal idp As Integer, ByVal cod As String, ByVal can As Integer)
         ' CInt throws InvalidCastException if id is not numeric text.
         Dim d As New Dpromo(CInt(id), CStr(idp), cod, can)
-        Return d.Insertar_propromo(d)
+        Return d.Update_propromo(d)
     End Function
     Public Function Del_promo(ByVal art As String)
         ' Del_promo and Delete_propromo build the same single-string Dpromo.
