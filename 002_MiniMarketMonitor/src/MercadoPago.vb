@@ -274,8 +274,10 @@ Public Class MercadoPago
                 If cmd.ExecuteNonQuery() Then
                     MsgBox("La caja se ha Guardado con EXITO",
                     MsgBoxStyle.ApplicationModal)
+                    Dcon()
                     Return True
                 End If
+                Dcon()
                 Return True
             End Using
 
@@ -307,8 +309,10 @@ Public Class MercadoPago
                 If cmd.ExecuteNonQuery() Then
                     MsgBox("La Configuración se ha Modificado con EXITO",
                     MsgBoxStyle.ApplicationModal)
+                    Dcon()
                     Return True
                 End If
+                Dcon()
                 Return True
             End Using
 
@@ -337,8 +341,10 @@ Public Class MercadoPago
                 If cmd.ExecuteNonQuery() Then
                     MsgBox("La Caja se asigno con EXITO",
                     MsgBoxStyle.ApplicationModal)
+                    Dcon()
                     Return True
                 End If
+                Dcon()
                 Return True
             End Using
 
