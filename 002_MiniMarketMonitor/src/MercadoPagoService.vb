@@ -13,8 +13,7 @@ Public Class MercadoPagoService
 
     Public Async Function EnviarCobroAlQR(monto As Decimal, referencia As String, token As String, usuarioId As String, cajaId As String) As Task(Of Boolean)
         Try
-            Dim client As New HttpClient()
-            client.DefaultRequestHeaders.Authorization = New AuthenticationHeaderValue("Bearer", token)
+            _httpClient.DefaultRequestHeaders.Authorization = New AuthenticationHeaderValue("Bearer", token)
 
             Dim json As String = "{""external_reference"": """ & referencia & """," &
                      """title"": ""Venta LorreTo""," &
@@ -31,7 +30,7 @@ Public Class MercadoPagoService
             Dim content As New StringContent(json, Encoding.UTF8, "application/json")
             Dim url As String = $"https://api.mercadopago.com/instore/orders/qr/seller/collectors/{usuarioId}/pos/{cajaId}/qrs"
 
-            Dim response As HttpResponseMessage = Await client.PutAsync(url, content)
+            Dim response As HttpResponseMessage = Await _httpClient.PutAsync(url, content)
 
             If response.IsSuccessStatusCode Then
                 Return True
@@ -41,6 +40,7 @@ Public Class MercadoPagoService
                 Return False
             End If
         Catch ex As Exception
+            MsgBox("Error MP: " & ex.Message)
             Return False
         End Try
     End Function
