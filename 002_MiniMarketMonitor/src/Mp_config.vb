@@ -135,6 +135,12 @@ Public Class Mp_config
         guarda.Visible = False
         editar.Visible = True
 
+        tta.Text = Loginp.token
+        tuis.Text = Loginp.userid
+        tcs.Text = Loginp.clientsecret
+        test.Checked = (Loginp.modo = -1)
+        prod.Checked = (Loginp.modo = 0)
+
         tta.ReadOnly = True
         tuis.ReadOnly = True
         tcs.ReadOnly = True
@@ -196,6 +202,10 @@ Public Class Mp_config
     End Sub
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
+        If DataGridView1.CurrentRow Is Nothing Then
+            Exit Sub
+        End If
+        DataGridView1_Click(sender, e)
         Nuevo.Visible = False
         Button1.Visible = False
         Button2.Visible = True
@@ -269,6 +279,7 @@ Public Class Mp_config
 
         If val = 1 Then
             'update
+            idc = DataGridView1.Item(0, DataGridView1.CurrentRow.Index).Value
             mp.Update_caja(idc, nc, suc, ext, pos, qr)
         ElseIf val = 2 Then
             'nueva
@@ -340,10 +351,14 @@ Public Class Mp_config
 
     Private Sub Button6_Click(sender As Object, e As EventArgs) Handles Button6.Click
         Dim mp As New Lmercadopago
-        ' ncaja is only set when the user commits a combo selection, so it is Nothing if none was
-        ' made since the form opened.
+        ' ncaja is taken from the combo's current selection, and nothing is assigned when none is
+        ' shown.
+        If Cb_Cajas.SelectedValue Is Nothing Then
+            Exit Sub
+        End If
+        ncaja = Cb_Cajas.GetItemText(Cb_Cajas.SelectedItem)
         mp.Elige_caja(ncaja)
-        Loginp.idcaja = idc
+        Loginp.idcaja = Cb_Cajas.SelectedValue
         Loginp.mpcaja = ncaja
 
         ' Reselects the assigned counter so the combo shows what was saved.
