@@ -6,12 +6,13 @@ Public Class OrdernarTotal
     End Sub
 
     Public Function ObtenerTotalNombre(ByVal totalItem As String) As String
-        Dim res As String = totalItem.Split(delimitador)(0)
+        Dim pos As Integer = totalItem.LastIndexOfAny(delimitador)
+        Dim res As String = If(pos < 0, totalItem, totalItem.Substring(0, pos))
         Return res
     End Function
 
     Public Function ObtenerTotalCantidad(ByVal totalItem As String) As String
-        Dim res As String = totalItem.Split(delimitador)(1)
+        Dim res As String = totalItem.Substring(totalItem.LastIndexOfAny(delimitador) + 1)
         Return res
     End Function
 
