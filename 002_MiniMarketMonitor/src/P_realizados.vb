@@ -16,7 +16,7 @@ Public Class P_realizados
         Dim dt1 As New DataTable
         dt1 = selectdt(s)
 
-        ' With no rows, the grid keeps the previous search's results.
+        ' With no rows, the grid is cleared.
         If dt1.Rows.Count > 0 Then
             DataGridView2.DataSource = dt1
 
@@ -40,6 +40,8 @@ Public Class P_realizados
             DataGridView2.Columns(5).Visible = False
 
             DataGridView2.Columns(4).DefaultCellStyle.Format = "C2"
+        Else
+            DataGridView2.DataSource = Nothing
         End If
 
 
