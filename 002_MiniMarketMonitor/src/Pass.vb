@@ -5,8 +5,8 @@ Public Class pass
         pass1 = tpas1.Text
         pass2 = tpas2.Text
 
-        ' Two empty fields also count as matching, so an empty password gets saved.
-        If pass1 = pass2 Then
+        ' Two empty fields are not accepted as a matching password.
+        If pass1 = pass2 AndAlso pass1 <> "" Then
             Dim usv As New Lvendedor
             usv.Update_pass2(Loginp.id, pass1)
             Me.Close()

@@ -37,6 +37,8 @@ Public Class VendedoresTests
         Loginp.id = id
         Dim p As New pass
         p.Show()
+        p.guarda2.PerformClick()
+        Assert.Equal("Las contraseñas deben ser iguales", Dialogos.Ultimo())
         p.tpas1.Text = "clave9"
         p.tpas2.Text = "clave9"
         p.guarda2.PerformClick()
