@@ -121,7 +121,7 @@ Public Class Proveedores
         comentario.ReadOnly = True
 
         Nuevo.Visible = True
-        editar.Visible = True
+        editar.Visible = False
         cancel.Visible = False
         guarda.Visible = False
 
