@@ -108,6 +108,7 @@ Public Class Retiros_caja
         conc.Clear()
         tot.Clear()
         tot.Text = 0
+        retiro = 0
         Cbpara.Focus()
     End Sub
 
@@ -123,8 +124,8 @@ Public Class Retiros_caja
 
     Private Sub guarda_Click(sender As Object, e As EventArgs) Handles guarda.Click
         Dim tic As New Ltickets
-        ' retiro is set only in tot_Leave. Clicking this button moves focus off tot first, so
-        ' Leave runs before this handler.
+        ' retiro is reset by nuevo and set in tot_Leave. Clicking this button moves focus off tot
+        ' first, so Leave runs before this handler.
         tic.Insertar_tic(Loginp.id, CInt(Cbpara.SelectedValue), conc.Text, retiro, 0)
 
         Try

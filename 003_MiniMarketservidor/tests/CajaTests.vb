@@ -38,6 +38,11 @@ Public Class CajaTests
         r.guarda.PerformClick()
         Assert.Equal(1, Turno.Filas(r.DataGridView2))
         Assert.Equal(300.ToString("C"), r.Total.Text)
+        ' A new withdrawal saved with the amount box left at its 0 does not repeat the last amount.
+        r.nuevo.PerformClick()
+        r.conc.Text = "Vale"
+        r.guarda.PerformClick()
+        Assert.Equal(300.ToString("C"), r.Total.Text)
 
         m.PagosRealizadosToolStripMenuItem.PerformClick()
         Dim pr As P_realizados = Turno.Pantalla(Of P_realizados)(m)
@@ -48,6 +53,6 @@ Public Class CajaTests
         Assert.Equal(800.ToString("C"), pr.tot.Text)
 
         Assert.Equal("1:Proveedor leche:800.00:1", CStr(BaseDatos.Valor("Marketdb", "SELECT GROUP_CONCAT(idv, ':', con, ':', tot, ':', fp) FROM pagos")))
-        Assert.Equal("1:1:Adelanto:300.00:0", CStr(BaseDatos.Valor("Marketdb", "SELECT GROUP_CONCAT(idv, ':', para, ':', conc, ':', imp, ':', pag) FROM tickets")))
+        Assert.Equal("1:1:Adelanto:300.00:0,1:1:Vale:0.00:0", CStr(BaseDatos.Valor("Marketdb", "SELECT GROUP_CONCAT(idv, ':', para, ':', conc, ':', imp, ':', pag ORDER BY id) FROM tickets")))
     End Sub
 End Class
