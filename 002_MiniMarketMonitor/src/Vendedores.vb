@@ -77,10 +77,10 @@ Public Class Vendedores
 
     Private Sub pagar_Click(sender As Object, e As EventArgs)
         If MsgBox("Va a marcar como pagados los Ticket de " & nom & " por un Total de $ " & totalsum & vbCrLf & " ¿Desea Continuar?", MsgBoxStyle.YesNo) = vbYes Then
-            ' The indices follow this routine's own select order: 2 is Importe and 3 is Id.
+            ' Id is read by column name; after the reload below, index 2 is Importe in this routine's own select order.
             For Each filat As DataGridViewRow In DataGridView2.Rows
-                If filat.Cells(3).Value IsNot Nothing Then
-                    idt = filat.Cells(3).Value
+                If filat.Cells("Id").Value IsNot Nothing Then
+                    idt = filat.Cells("Id").Value
                     Dim cp As New Ltickets
                     cp.Update_tic(idt)
                 End If
