@@ -36,6 +36,7 @@ Public Class cliente
         editar.Visible = True
         cancel.Visible = False
         guarda.Visible = False
+        editar.Enabled = False
     End Sub
 
     Private Sub guarda_Click(sender As Object, e As EventArgs) Handles guarda.Click
@@ -118,6 +119,7 @@ Public Class cliente
         editar.Visible = True
         cancel.Visible = False
         guarda.Visible = False
+        editar.Enabled = False
     End Sub
 
     Private Sub nuevo_Click(sender As Object, e As EventArgs) Handles nuevo.Click
@@ -160,6 +162,7 @@ Public Class cliente
         editar.Visible = True
         cancel.Visible = False
         guarda.Visible = False
+        editar.Enabled = True
     End Sub
 
 

@@ -37,6 +37,8 @@ Public Class ClientesTests
         c.avi.Checked = False
         c.guarda.PerformClick()
         Assert.Equal("Ana Gomez", c.DgvCli.Item(1, 0).Value)
+        ' The boxes are empty after saving, so Editar waits for a row to be picked.
+        Assert.False(c.editar.Enabled)
         Eventos.ClicFila(c.DgvCli, 0)
         Assert.False(c.avi.Checked)
         c.editar.PerformClick()
