@@ -313,10 +313,15 @@ Public Class Conect
     ' contra cloud-ca.pem, para quien la abra y cierre fuera del singleton.
     ' El llamador es responsable de cerrarla.
     Public Shared Function ObtenerConexionQ() As MySqlConnection
-        ' There is no Try here, so a missing CA file or a failed Open reaches the caller as an
+        ' Nothing is caught here, so a missing CA file or a failed Open reaches the caller as an
         ' exception.
         Dim conexion As New MySqlConnection(ArmarCadenaQ())
-        conexion.Open()
+        Try
+            conexion.Open()
+        Catch
+            conexion.Dispose()
+            Throw
+        End Try
         Return conexion
     End Function
 
