@@ -33,6 +33,7 @@ Public Class iniciocaja
     End Sub
 
     Private Sub cancelar_Click(sender As Object, e As EventArgs) Handles cancelar.Click
+        tcam.Text = caja
         tcam.Enabled = False 'Deshabilitar edicion
         guardarf.Visible = False
         cancelar.Visible = False
