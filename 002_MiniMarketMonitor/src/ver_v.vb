@@ -44,6 +44,7 @@ Public Class ver_v
                 dgvvent.Columns(3).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
                 dgvvent.Columns(2).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
             Else
+                dgvvent.DataSource = Nothing
                 MessageBox.Show("No Existen Ventas aún.")
             End If
 
@@ -89,7 +90,7 @@ Public Class ver_v
         Dim dvp As String = "select * from prod where idv=" & idv
         Dim vdv As New DataTable
         vdv = Funciones.selectdt(dvp)
-        ' On an empty sale Dgvpro keeps the previous sale's products.
+        ' On an empty sale Dgvpro is cleared.
         If vdv.Rows.Count > 0 Then
             Dgvpro.DataSource = vdv
             Dim gcc As New EstiloDatagrid(Dgvpro)
@@ -113,6 +114,7 @@ Public Class ver_v
             Dgvpro.Columns(7).HeaderText = "Importe"
             Dgvpro.Columns(7).DefaultCellStyle.Format = "C2"
         Else
+            Dgvpro.DataSource = Nothing
             MessageBox.Show("La Venta esta vacia no tiene productos")
         End If
     End Sub
