@@ -86,7 +86,7 @@ Public Class verventas
         s = "select * from prod where idv=" & idv
         Dim dt As New DataTable
         dt = Funciones.selectdt(s)
-        ' When the sale has no items, Dgvpro keeps the previous sale's items.
+        ' When the sale has no items, Dgvpro is cleared.
         If dt.Rows.Count > 0 Then
             Dgvpro.DataSource = dt
             Dim actualizar = New EstiloDatagrid(Dgvpro)
@@ -114,6 +114,7 @@ Public Class verventas
             Dgvpro.Columns(7).DefaultCellStyle.Format = "C2"
 
         Else
+            Dgvpro.DataSource = Nothing
             MessageBox.Show("No Existen Ventas aún.")
         End If
     End Sub
