@@ -308,7 +308,7 @@ Public Class Darticulos
         Finally
             Dconx()
         End Try
-        Update_art = True
+        Update_art = False
     End Function
 
     Public Function Update_artstkmen(dor As Darticulos) As Boolean
@@ -334,7 +334,7 @@ Public Class Darticulos
         Finally
             Dconx()
         End Try
-        Update_artstkmen = True
+        Update_artstkmen = False
     End Function
 
     Public Function Update_artstkmas(dor As Darticulos) As Boolean
@@ -369,7 +369,7 @@ Public Class Darticulos
         Finally
             Dconx()
         End Try
-        Update_artstkmas = True
+        Update_artstkmas = False
     End Function
     ' Funcion Insertar_promo
     Public Function Insertar_promo(dor As Darticulos) As Boolean
@@ -438,7 +438,7 @@ Public Class Darticulos
         Finally
             Dconx()
         End Try
-        Return True
+        Return False
     End Function
     'Funcion Select: Id de la promo por su código
     Public Function idp_promo(cod As String) As Integer
