@@ -129,9 +129,11 @@ Public Class Dbackup
              TypeOf v Is Double OrElse
              TypeOf v Is Decimal
                 ' Invariant culture always uses a point. Under a comma-decimal culture 12,5 would
-                ' otherwise be written and break the INSERT. NaN, Infinity or a Double beyond
-                ' Decimal's range throws, which fails the whole backup.
-                Return Convert.ToDecimal(v).ToString(CultureInfo.InvariantCulture)
+                ' otherwise be written and break the INSERT. Single and Double use round-trip
+                ' format so no digits are lost.
+                If TypeOf v Is Decimal Then Return CDec(v).ToString(CultureInfo.InvariantCulture)
+                If TypeOf v Is Single Then Return CSng(v).ToString("R", CultureInfo.InvariantCulture)
+                Return CDbl(v).ToString("R", CultureInfo.InvariantCulture)
 
             Case TypeOf v Is Date
                 ' MySQL literal format with a 24-hour clock. Fractional seconds are dropped.
@@ -139,6 +141,7 @@ Public Class Dbackup
 
             Case TypeOf v Is Byte()
                 Dim bytes() As Byte = v
+                If bytes.Length = 0 Then Return "''"
                 ' Hex literal without separators, e.g. bytes 0A and FF give 0x0AFF.
                 Return "0x" & BitConverter.ToString(bytes).Replace("-", "")
 
