@@ -92,52 +92,58 @@ Public Class Dpromo
     ' Update promotion item
     Function Update_propromo(ByVal dor As Dpromo) As Boolean
         Conectax()
-        Dim update_query As String = "UPDATE promo SET idp=@idp, cod=@cod, can=@can WHERE id=@id"
-        Using micomando As New MySql.Data.MySqlClient.MySqlCommand(update_query, connx)
-            micomando.Parameters.AddWithValue("@id", IdValor)
-            micomando.Parameters.AddWithValue("@idp", IdpValor)
-            micomando.Parameters.AddWithValue("@cod", ArtValor)
-            micomando.Parameters.AddWithValue("@can", CanValor)
+        Try
+            Dim update_query As String = "UPDATE promo SET idp=@idp, cod=@cod, can=@can WHERE id=@id"
+            Using micomando As New MySql.Data.MySqlClient.MySqlCommand(update_query, connx)
+                micomando.Parameters.AddWithValue("@id", IdValor)
+                micomando.Parameters.AddWithValue("@idp", IdpValor)
+                micomando.Parameters.AddWithValue("@cod", ArtValor)
+                micomando.Parameters.AddWithValue("@can", CanValor)
 
-            If micomando.ExecuteNonQuery() > 0 Then
-                Dconx()
-                Return True
-            End If
-        End Using
-        Dconx()
-        Return False
+                If micomando.ExecuteNonQuery() > 0 Then
+                    Return True
+                End If
+            End Using
+            Return False
+        Finally
+            Dconx()
+        End Try
     End Function
 
     ' Delete promotion item by idp
     Function Delete_propromo(ByVal dor As Dpromo) As Boolean
         Conectax()
-        Dim delete_query As String = "DELETE FROM promo WHERE idp = @id"
-        Using micomando As New MySql.Data.MySqlClient.MySqlCommand(delete_query, connx)
-            micomando.Parameters.AddWithValue("@id", IdpValor)
+        Try
+            Dim delete_query As String = "DELETE FROM promo WHERE idp = @id"
+            Using micomando As New MySql.Data.MySqlClient.MySqlCommand(delete_query, connx)
+                micomando.Parameters.AddWithValue("@id", IdpValor)
 
-            If micomando.ExecuteNonQuery() > 0 Then
-                Dconx()
-                Return True
-            End If
-        End Using
-        Dconx()
-        Return False
+                If micomando.ExecuteNonQuery() > 0 Then
+                    Return True
+                End If
+            End Using
+            Return False
+        Finally
+            Dconx()
+        End Try
     End Function
 
     Function Del_promo(ByVal dor As Dpromo) As Boolean
         Conectax()
-        Dim delete_query As String = "DELETE FROM articulos WHERE cod = @cod"
-        Using micomando As New MySql.Data.MySqlClient.MySqlCommand(delete_query, connx)
-            micomando.Parameters.AddWithValue("@cod", IdpValor)
+        Try
+            Dim delete_query As String = "DELETE FROM articulos WHERE cod = @cod"
+            Using micomando As New MySql.Data.MySqlClient.MySqlCommand(delete_query, connx)
+                micomando.Parameters.AddWithValue("@cod", IdpValor)
 
-            If micomando.ExecuteNonQuery() > 0 Then
-                MessageBox.Show("La promo se ha Eliminado con éxito")
-                Dconx()
-                Return True
-            End If
-        End Using
-        Dconx()
-        Return False
+                If micomando.ExecuteNonQuery() > 0 Then
+                    MessageBox.Show("La promo se ha Eliminado con éxito")
+                    Return True
+                End If
+            End Using
+            Return False
+        Finally
+            Dconx()
+        End Try
     End Function
     Public Function precio_art(idp) As Double
         Dim importe As Double = 0.0
