@@ -27,21 +27,24 @@ Public Class Lbackup
             Try
                 Dim c As New Conect
                 If c.Conectam Then
-                    Dim sq As String = "SELECT [foto] FROM [Ruta] WHERE ID = 1"
-                    Using cmd As New Data.OleDb.OleDbCommand(sq, connm)
-                        Dim result = cmd.ExecuteScalar()
-                        If result IsNot Nothing AndAlso Not IsDBNull(result) Then
-                            ' The path is stored encrypted. A decrypted folder that no longer
-                            ' exists is ignored and the user is asked again.
-                            Dim rutaDesached = Funciones.Descifrar(result.ToString())
-                            If Not String.IsNullOrEmpty(rutaDesached) AndAlso Directory.Exists(rutaDesached) Then
-                                pathDestino = rutaDesached
-                                ' Caching it in Loginp.pathfot skips this query on the next call.
-                                Loginp.pathfot = rutaDesached
+                    Try
+                        Dim sq As String = "SELECT [foto] FROM [Ruta] WHERE ID = 1"
+                        Using cmd As New Data.OleDb.OleDbCommand(sq, connm)
+                            Dim result = cmd.ExecuteScalar()
+                            If result IsNot Nothing AndAlso Not IsDBNull(result) Then
+                                ' The path is stored encrypted. A decrypted folder that no longer
+                                ' exists is ignored and the user is asked again.
+                                Dim rutaDesached = Funciones.Descifrar(result.ToString())
+                                If Not String.IsNullOrEmpty(rutaDesached) AndAlso Directory.Exists(rutaDesached) Then
+                                    pathDestino = rutaDesached
+                                    ' Caching it in Loginp.pathfot skips this query on the next call.
+                                    Loginp.pathfot = rutaDesached
+                                End If
                             End If
-                        End If
-                    End Using
-                    c.Dconm()
+                        End Using
+                    Finally
+                        c.Dconm()
+                    End Try
                 End If
             Catch ex As Exception
                 ' Ignorar errores al leer de BD, intentar con ruta por defecto
