@@ -17,7 +17,7 @@ Public Class Lpromo
     Public Function Update_propromo(ByVal id As String, ByVal idp As Integer, ByVal cod As String, ByVal can As Integer)
         ' CInt throws InvalidCastException when id is not numeric, and idp travels as a string.
         Dim d As New Dpromo(CInt(id), CStr(idp), cod, can)
-        Update_propromo = d.Insertar_propromo(d)
+        Update_propromo = d.Update_propromo(d)
     End Function
     Public Function Del_promo(ByVal art As String)
         Dim d As New Dpromo(art)
