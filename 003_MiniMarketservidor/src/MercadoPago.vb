@@ -294,8 +294,9 @@ Public Class MercadoPago
             End Using
         Catch ex As Exception
             MsgBox("Error Cargar la Caja de Mercado Pago: " & ex.Message, MsgBoxStyle.Critical)
-            Dcon()
             Return False
+        Finally
+            Dcon()
         End Try
     End Function
     ''' <summary>
@@ -321,8 +322,9 @@ Public Class MercadoPago
             End Using
         Catch ex As Exception
             MsgBox("Error Cargar la Caja de Mercado Pago: " & ex.Message, MsgBoxStyle.Critical)
-            Dcon()
             Return False
+        Finally
+            Dcon()
         End Try
     End Function
     ''' <summary>
@@ -345,8 +347,9 @@ Public Class MercadoPago
             End Using
         Catch ex As Exception
             MsgBox("Error Guardar la asignación de Caja: " & ex.Message, MsgBoxStyle.Critical)
-            Dcon()
             Return False
+        Finally
+            Dcon()
         End Try
     End Function
 End Class
