@@ -281,7 +281,7 @@ Public Class SplashForm
             checkScript.AppendLine("    if (-not $svc -or $svc.Status -ne 'Running' -or $svc.StartType -ne 'Automatic') { $needsFix = $true }")
             checkScript.AppendLine("}")
 
-            checkScript.AppendLine("$rules = Get-NetFirewallRule -DisplayGroup 'Network Discovery', 'File and Printer Sharing' -ErrorAction SilentlyContinue")
+            checkScript.AppendLine("$rules = Get-NetFirewallRule -Group '@FirewallAPI.dll,-32752', '@FirewallAPI.dll,-28502' -ErrorAction SilentlyContinue")
             checkScript.AppendLine("if ($rules) {")
             checkScript.AppendLine("    if ($rules | Where-Object { $_.Enabled -ne 'True' }) { $needsFix = $true }")
             checkScript.AppendLine("} else { $needsFix = $true }")
@@ -319,6 +319,7 @@ Public Class SplashForm
             Else
                 LogDebug("ConfigurarRedLocal: procCheck no terminó a tiempo después de kill.")
             End If
+            procCheck.Dispose()
 
             Try : System.IO.File.Delete(tempCheckFile) : Catch ex As Exception : LogDebug("ConfigurarRedLocal: No se pudo eliminar tempCheckFile: " & ex.Message) : End Try
 
@@ -338,12 +339,13 @@ Public Class SplashForm
                 fixScript.AppendLine("    }")
                 fixScript.AppendLine("}")
 
-                fixScript.AppendLine("Set-NetFirewallRule -DisplayGroup 'Network Discovery' -Enabled True -ErrorAction SilentlyContinue")
-                fixScript.AppendLine("Set-NetFirewallRule -DisplayGroup 'File and Printer Sharing' -Enabled True -ErrorAction SilentlyContinue")
+                fixScript.AppendLine("Set-NetFirewallRule -Group '@FirewallAPI.dll,-32752' -Enabled True -ErrorAction SilentlyContinue")
+                fixScript.AppendLine("Set-NetFirewallRule -Group '@FirewallAPI.dll,-28502' -Enabled True -ErrorAction SilentlyContinue")
 
                 Dim safePath As String = Loginp.pathbd.Replace("'", "''")
                 fixScript.AppendLine("if (-not (Get-SmbShare -Name 'Dorsavia_BD' -ErrorAction SilentlyContinue)) {")
-                fixScript.AppendLine("    New-SmbShare -Name 'Dorsavia_BD' -Path '" & safePath & "' -FullAccess 'Everyone', 'Todos' -ErrorAction SilentlyContinue")
+                fixScript.AppendLine("    $everyone = (New-Object System.Security.Principal.SecurityIdentifier('S-1-1-0')).Translate([System.Security.Principal.NTAccount]).Value")
+                fixScript.AppendLine("    New-SmbShare -Name 'Dorsavia_BD' -Path '" & safePath & "' -FullAccess $everyone -ErrorAction SilentlyContinue")
                 fixScript.AppendLine("}")
 
                 Dim tempFixFile As String = System.IO.Path.Combine(System.IO.Path.GetTempPath(), "dorsavia_net_fix.ps1")
@@ -370,6 +372,7 @@ Public Class SplashForm
                     Try : procFix.Kill() : Catch : End Try
                     LogDebug("ConfigurarRedLocal: procFix excedió el tiempo de espera de 15 segundos.")
                 End If
+                procFix.Dispose()
 
                 Try : System.IO.File.Delete(tempFixFile) : Catch ex As Exception : LogDebug("ConfigurarRedLocal: No se pudo eliminar tempFixFile: " & ex.Message) : End Try
             Else
