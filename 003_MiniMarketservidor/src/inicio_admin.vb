@@ -111,8 +111,10 @@ Public Class inicio_admin
     ''' </summary>
     Public Sub AbrirFormulario(ByVal frmhijo As Object)
         If contenedor.Controls.Count > 0 Then
-            ' The previous child is removed from contenedor here. This method does not close it.
+            ' The previous child is removed from contenedor here and then disposed.
+            Dim anterior As Control = contenedor.Controls(0)
             contenedor.Controls.RemoveAt(0)
+            anterior.Dispose()
 
             Dim fh As Form = DirectCast(frmhijo, Form)
             fh.TopLevel = False
@@ -321,7 +323,7 @@ Public Class inicio_admin
                     End If
 
                     ' Advertencia antes de sobrescribir todo
-                    If MsgBox($"¿Está seguro de que desea restaurar el backup seleccionado en la base de datos '{nombreBaseTarget}'?{Environment.NewLine}ADVERTENCIA: Esta operación reemplazará TODOS los datos actuales de la base.", vbYesNo + vbCritical + vbQuestion, "Confirmar Restauración") = vbYes Then
+                    If MsgBox($"¿Está seguro de que desea restaurar el backup seleccionado en la base de datos '{nombreBaseTarget}'?{Environment.NewLine}ADVERTENCIA: Esta operación reemplazará TODOS los datos actuales de la base.", vbYesNo + vbCritical, "Confirmar Restauración") = vbYes Then
 
                         ' Leer todo el texto del archivo
                         ' Se usa utf8 para asegurar que caracteres especiales como ñ funcionen
