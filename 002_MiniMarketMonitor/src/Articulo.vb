@@ -72,6 +72,7 @@ Public Class Articulo
     ''' table breaks this mapping.
     ''' </summary>
     Private Sub DataGridView1_Click(sender As Object, e As EventArgs) Handles DataGridView1.Click
+        If DataGridView1.CurrentRow Is Nothing Then Exit Sub
         Dim y As Integer = DataGridView1.CurrentRow.Index
         cod.Text = DataGridView1.Item(0, y).Value
         des.Text = DataGridView1.Item(2, y).Value

@@ -157,6 +157,7 @@ Public Class Cuentas
     End Sub
 
     Private Sub DgvCli_Click(sender As Object, e As EventArgs) Handles DgvCli.Click
+        If DgvCli.CurrentRow Is Nothing Then Exit Sub
         Dim fila As Integer = DgvCli.CurrentRow.Index
         Dim tot As Double = Convert.ToDouble(DgvCli.Item(3, fila).Value)
         ' Here idv holds the sale Id from column 0, not the seller id that the idv field holds in

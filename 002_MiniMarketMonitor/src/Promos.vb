@@ -296,6 +296,7 @@ Public Class Promos
     ''' view.
     ''' </summary>
     Private Sub Dgvpro_DoubleClick(sender As Object, e As EventArgs) Handles Dgvpro.DoubleClick
+        If Dgvpro.CurrentRow Is Nothing Then Exit Sub
         Dim index As Integer = Dgvpro.CurrentRow.Index
 
         cod = If(Dgvpro(0, index).Value?.ToString(), "")
@@ -448,6 +449,7 @@ Public Class Promos
     End Sub
 
     Private Sub DvArt_DoubleClick(sender As Object, e As EventArgs) Handles DvArt.DoubleClick
+        If DvArt.CurrentRow Is Nothing Then Exit Sub
         Dim index As Integer = DvArt.CurrentRow.Index
         ' This fills in the code only; pressing Enter in ingcod adds the article.
         ingcod.Text = DvArt(0, index).Value.ToString()

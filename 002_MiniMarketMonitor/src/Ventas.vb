@@ -395,6 +395,7 @@ Public Class Ventas
     End Sub
 
     Private Sub DvArt_DoubleClick(sender As Object, e As EventArgs) Handles DvArt.DoubleClick
+        If DvArt.CurrentRow Is Nothing Then Exit Sub
         Dim FilaSeleccionada = DvArt.CurrentRow.Index
 
         ' This only fills the code box. The article is added when Enter is pressed in ingcod.
@@ -439,6 +440,7 @@ Public Class Ventas
     End Sub
 
     Private Sub DgvFp_Click(sender As Object, e As EventArgs) Handles DgvFp.Click
+        If DgvFp.CurrentRow Is Nothing Then Exit Sub
         Dim FilaSeleccionada = DgvFp.CurrentRow.Index
         idfp = DgvFp(0, FilaSeleccionada).Value
         fpago.Text = DgvFp(1, FilaSeleccionada).Value
@@ -455,6 +457,7 @@ Public Class Ventas
     End Sub
 
     Private Sub Dgvcli_Click(sender As Object, e As EventArgs) Handles Dgvcli.Click
+        If Dgvcli.CurrentRow Is Nothing Then Exit Sub
         Dim FilaSeleccionada = Dgvcli.CurrentRow.Index
         idc = Dgvcli(0, FilaSeleccionada).Value
         cliente.Text = Dgvcli(1, FilaSeleccionada).Value
