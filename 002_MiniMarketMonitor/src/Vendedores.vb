@@ -57,7 +57,7 @@ Public Class Vendedores
         ' Resets the level to the nivel row whose Id is 1, since Cbniv's ValueMember is Id.
         Cbniv.SelectedValue = 1
         Nuevo.Visible = True
-        editar.Visible = True
+        editar.Visible = False
         cancel.Visible = False
         guarda.Visible = False
         rest.Visible = False
@@ -119,7 +119,7 @@ Public Class Vendedores
         ususario.Clear()
         Cbniv.SelectedValue = 1
         Nuevo.Visible = True
-        editar.Visible = True
+        editar.Visible = False
         cancel.Visible = False
         guarda.Visible = False
         rest.Visible = False
@@ -213,7 +213,7 @@ Public Class Vendedores
         Cbniv.ValueMember = "Id"
 
         Nuevo.Visible = True
-        editar.Visible = True
+        editar.Visible = False
         cancel.Visible = False
         guarda.Visible = False
         rest.Visible = False
