@@ -24,7 +24,7 @@ Public Class Darticulos
     Private a_min As Integer
     Private a_ini As Integer
     Private a_avi As Integer
-    Private a_sql As String
+    Private a_codbus As String
     '//////////////////////////////////////////////////////////////////////////
 
     Sub New(ByVal art As String, ByVal des As String, ByVal pro As Integer, ByVal cosp As Double, ByVal cp As Integer, ByVal cos As Double, ByVal mar As Integer, ByVal pvp As Double, ByVal stk As Double, ByVal min As Integer, ByVal ini As Integer, ByVal avi As Integer, ByVal fam As Integer) '// Datos del artículo
@@ -83,8 +83,8 @@ Public Class Darticulos
     ''' Busca_art reads the article code from this field, so the code must be passed here and not
     ''' through Artarticulos.
     ''' </summary>
-    Sub New(ByVal sql As String) 'Instrucción sql
-        a_sql = sql
+    Sub New(ByVal codigo As String) 'código a buscar
+        a_codbus = codigo
     End Sub
 
     Sub New()
@@ -108,12 +108,12 @@ Public Class Darticulos
         End Get
     End Property
 
-    Public Property Sqlarticulos As String '// Codigo SQL
+    Public Property Codbusarticulos As String '// Codigo a buscar
         Set(value As String)
-            a_sql = value
+            a_codbus = value
         End Set
         Get
-            Return a_sql
+            Return a_codbus
         End Get
     End Property
 
@@ -274,8 +274,8 @@ Public Class Darticulos
             Conectax(False)
             Dim sqlco As String = "SELECT * FROM articulos WHERE cod=@art"   ' busca un articulo
             Dim comando As New MySqlCommand(sqlco, connx)
-            ' The lookup code comes from Sqlarticulos, which New(sql) sets.
-            comando.Parameters.AddWithValue("@art", Me.Sqlarticulos)
+            ' The lookup code comes from Codbusarticulos, which New(codigo) sets.
+            comando.Parameters.AddWithValue("@art", Me.Codbusarticulos)
             Return comando.ExecuteReader()
         Catch ex As Exception
             MsgBox("Error al buscar artículo: " & ex.Message, MsgBoxStyle.Critical)

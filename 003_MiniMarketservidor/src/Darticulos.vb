@@ -19,7 +19,7 @@ Public Class Darticulos
     Private a_min As Integer
     Private a_ini As Integer
     Private a_avi As Integer
-    Private a_sql As String
+    Private a_codbus As String
     ''' <summary>
     ''' The parameter order differs from the field order: cosp comes before cp, and fam is last.
     ''' Check call sites when adding arguments.
@@ -70,10 +70,10 @@ Public Class Darticulos
         Me.a_stk = stk
     End Sub
     ''' <summary>
-    ''' The value is the article code matched by Busca_art as a parameter. It is not SQL text.
+    ''' The value is the article code matched by Busca_art as a parameter.
     ''' </summary>
-    Public Sub New(sql As String) 'buscar por codigo
-        Me.a_sql = sql
+    Public Sub New(codigo As String) 'buscar por codigo
+        Me.a_codbus = codigo
     End Sub
     Public Sub New() 'constructor por defecto
     End Sub
@@ -94,12 +94,12 @@ Public Class Darticulos
             Me.a_des = value
         End Set
     End Property
-    Public Property Sqlarticulos() As String
+    Public Property Codbusarticulos() As String
         Get
-            Return Me.a_sql
+            Return Me.a_codbus
         End Get
         Set(ByVal value As String)
-            Me.a_sql = value
+            Me.a_codbus = value
         End Set
     End Property
     Public Property Proarticulos() As Integer
@@ -248,9 +248,9 @@ Public Class Darticulos
 
             Dim query As String = "SELECT * FROM articulos WHERE cod=@art"
             Dim cmd As New MySqlCommand(query, connx)
-            ' Bound from Sqlarticulos, which the New(sql) constructor sets. Artarticulos is not
+            ' Bound from Codbusarticulos, which the New(codigo) constructor sets. Artarticulos is not
             ' used.
-            cmd.Parameters.AddWithValue("@art", Sqlarticulos)
+            cmd.Parameters.AddWithValue("@art", Codbusarticulos)
             resultado = cmd.ExecuteReader()
             Return resultado
 
@@ -442,7 +442,7 @@ Public Class Darticulos
     End Function
     'Funcion Select: Id de la promo por su código
     Public Function idp_promo(cod As String) As Integer
-        Dim Id_Venta As String = ""
+        Dim idPromo As String = ""
         Try
             Conectax()
             Dim Query As String = "SELECT id FROM articulos WHERE cod=@ven"
@@ -451,8 +451,8 @@ Public Class Darticulos
                 cmd.Parameters.AddWithValue("@ven", cod.Trim)
                 Using Leer As MySqlDataReader = cmd.ExecuteReader()
                     If Leer.Read() Then
-                        Id_Venta = Leer("id")
-                        Return CInt(Id_Venta)
+                        idPromo = Leer("id")
+                        Return CInt(idPromo)
                     End If
                 End Using
             End Using
@@ -461,8 +461,8 @@ Public Class Darticulos
         Finally
             Dconx()
         End Try
-        ' Id_Venta stays empty when nothing was read or an error occurred.
-        If Id_Venta = "" Then Return 0
-        Return CInt(Id_Venta)
+        ' idPromo stays empty when nothing was read or an error occurred.
+        If idPromo = "" Then Return 0
+        Return CInt(idPromo)
     End Function
 End Class

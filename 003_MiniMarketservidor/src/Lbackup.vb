@@ -34,11 +34,11 @@ Public Class Lbackup
                             If result IsNot Nothing AndAlso Not IsDBNull(result) Then
                                 ' The path is stored encrypted. A decrypted folder that no longer
                                 ' exists is ignored and the user is asked again.
-                                Dim rutaDesached = Funciones.Descifrar(result.ToString())
-                                If Not String.IsNullOrEmpty(rutaDesached) AndAlso Directory.Exists(rutaDesached) Then
-                                    pathDestino = rutaDesached
+                                Dim rutaDescifrada = Funciones.Descifrar(result.ToString())
+                                If Not String.IsNullOrEmpty(rutaDescifrada) AndAlso Directory.Exists(rutaDescifrada) Then
+                                    pathDestino = rutaDescifrada
                                     ' Caching it in Loginp.pathfot skips this query on the next call.
-                                    Loginp.pathfot = rutaDesached
+                                    Loginp.pathfot = rutaDescifrada
                                 End If
                             End If
                         End Using
