@@ -105,7 +105,7 @@ Public Class Dtickets : Inherits Conect
     End Property
 
     Public Function Insertar_tic(ByVal dor As Dtickets) As Boolean
-        Dim Transaca As Boolean = False
+        Dim exito As Boolean = False
         Dim Fechareg As String = DateTime.Now.ToString("yyyy-MM-dd HH:mm:ss")
 
         Try
@@ -120,26 +120,26 @@ Public Class Dtickets : Inherits Conect
                 cmdp.Parameters.AddWithValue("@con", Conticket)
                 cmdp.Parameters.AddWithValue("@imp", Impticket)
                 cmdp.Parameters.AddWithValue("@pag", 0)
-                Dim igual As Integer = cmdp.ExecuteNonQuery()
+                Dim filas As Integer = cmdp.ExecuteNonQuery()
 
-                If igual <> 0 Then
+                If filas <> 0 Then
                     MsgBox("El Retiro de Dinero se ha Guardado con EXITO", MsgBoxStyle.ApplicationModal)
-                    Transaca = True
+                    exito = True
                 End If
 
             End Using
 
         Catch ex As Exception
             MsgBox("Error al guardar adelanto de dinero: " & ex.Message, MsgBoxStyle.Critical)
-            Transaca = False
+            exito = False
         Finally
             Dconx()
         End Try
-        Return Transaca
+        Return exito
     End Function
 
     Public Function Insertar_pag(ByVal dor As Dtickets) As Boolean
-        Dim Transaca As Boolean = False
+        Dim exito As Boolean = False
         Dim Fechareg As String = DateTime.Now.ToString("yyyy-MM-dd HH:mm:ss")
 
         Try
@@ -153,26 +153,26 @@ Public Class Dtickets : Inherits Conect
                 cmdp.Parameters.AddWithValue("@con", Conticket)
                 cmdp.Parameters.AddWithValue("@imp", Impticket)
                 cmdp.Parameters.AddWithValue("@fp", Pagticket)
-                Dim igual As Integer = cmdp.ExecuteNonQuery()
+                Dim filas As Integer = cmdp.ExecuteNonQuery()
 
-                If igual <> 0 Then
+                If filas <> 0 Then
                     MsgBox("El Pago se ha Guardado con EXITO", MsgBoxStyle.ApplicationModal)
-                    Transaca = True
+                    exito = True
                 End If
 
             End Using
 
         Catch ex As Exception
             MsgBox("Error al guardar Pago: " & ex.Message, MsgBoxStyle.Critical)
-            Transaca = False
+            exito = False
         Finally
             Dconx()
         End Try
-        Return Transaca
+        Return exito
     End Function
 
     Public Function Update_tic(ByVal dor As Dtickets) As Boolean
-        Dim Transaca As Boolean = False
+        Dim exito As Boolean = False
         Try
             Conectax()
 
@@ -180,23 +180,23 @@ Public Class Dtickets : Inherits Conect
 
             Using cmdp As New MySql.Data.MySqlClient.MySqlCommand(sql, connx)
 
-                Dim igual As Integer = cmdp.ExecuteNonQuery()
+                Dim filas As Integer = cmdp.ExecuteNonQuery()
 
-                If igual <> 0 Then
+                If filas <> 0 Then
                     MsgBox("Los Ticket han cambiado a PAGADOS", MsgBoxStyle.ApplicationModal)
-                    Transaca = True
+                    exito = True
                 End If
 
             End Using
 
         Catch ex As Exception
             MsgBox("Error al modificar marcar como Pagado: " & ex.Message, MsgBoxStyle.Critical)
-            Transaca = False
+            exito = False
         Finally
             Dconx()
         End Try
 
-        Return Transaca
+        Return exito
     End Function
 
 End Class

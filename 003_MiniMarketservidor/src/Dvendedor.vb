@@ -166,8 +166,8 @@ Public Class Dvendedor : Inherits Conect
                 cmdp.Parameters.AddWithValue("@pass", "1234")
                 cmdp.Parameters.AddWithValue("@niv", Nivtecnico)
                 '_-------------------------------------------------
-                Dim igual As Integer = cmdp.ExecuteNonQuery()
-                If igual <> 0 Then
+                Dim filas As Integer = cmdp.ExecuteNonQuery()
+                If filas <> 0 Then
                     MsgBox("El Vendedor se ha Guardado con EXITO", MsgBoxStyle.ApplicationModal)
                     guardar = True
                 End If
@@ -183,7 +183,7 @@ Public Class Dvendedor : Inherits Conect
     End Function
 
     Public Function New_tec(ByVal dor As Dvendedor) As Boolean
-        Dim Transaca As Boolean = False
+        Dim exito As Boolean = False
 
         Try
             Conecta()
@@ -201,23 +201,23 @@ Public Class Dvendedor : Inherits Conect
                 cmdp.Parameters.AddWithValue("@niv", Nivtecnico)
                 cmdp.Parameters.AddWithValue("@id", Idtecnico)
                 '-------------------------------------------------------------------
-                Dim igual As Integer = cmdp.ExecuteNonQuery()
-                If igual <> 0 Then
-                    Transaca = True
+                Dim filas As Integer = cmdp.ExecuteNonQuery()
+                If filas <> 0 Then
+                    exito = True
                 End If
             End Using
         Catch ex As Exception
             MsgBox("Error al modificar Vendedor: " & ex.Message, MsgBoxStyle.Critical)
-            Transaca = False
+            exito = False
         Finally
             Dconx()
         End Try
 
-        Return Transaca
+        Return exito
     End Function
 
     Public Function Update_tec(ByVal dor As Dvendedor) As Boolean
-        Dim Transaca As Boolean = False
+        Dim exito As Boolean = False
 
         Try
             Conecta()
@@ -234,24 +234,24 @@ Public Class Dvendedor : Inherits Conect
                 cmdp.Parameters.AddWithValue("@niv", Nivtecnico)
                 cmdp.Parameters.AddWithValue("@id", Idtecnico)
                 '-------------------------------------------------------------------
-                Dim igual As Integer = cmdp.ExecuteNonQuery()
-                If igual <> 0 Then
+                Dim filas As Integer = cmdp.ExecuteNonQuery()
+                If filas <> 0 Then
                     MsgBox("El Vendedor se ha Modificado con EXITO", MsgBoxStyle.ApplicationModal)
-                    Transaca = True
+                    exito = True
                 End If
             End Using
         Catch ex As Exception
             MsgBox("Error al modificar Vendedor: " & ex.Message, MsgBoxStyle.Critical)
-            Transaca = False
+            exito = False
         Finally
             Dconx()
         End Try
 
-        Return Transaca
+        Return exito
     End Function
 
     Public Function Update_pass(ByVal dor As Dvendedor) As Boolean
-        Dim Transaca As Boolean = False
+        Dim exito As Boolean = False
 
         Try
             Conecta()
@@ -262,24 +262,24 @@ Public Class Dvendedor : Inherits Conect
                 cmdp.Parameters.AddWithValue("@pass", "1234")
                 cmdp.Parameters.AddWithValue("@id", Idtecnico)
                 '-------------------------------------------------------------------
-                Dim igual As Integer = cmdp.ExecuteNonQuery()
-                If igual <> 0 Then
+                Dim filas As Integer = cmdp.ExecuteNonQuery()
+                If filas <> 0 Then
                     MsgBox("La Contraseña se ha Restablecido con EXITO", MsgBoxStyle.ApplicationModal)
-                    Transaca = True
+                    exito = True
                 End If
             End Using
         Catch ex As Exception
             MsgBox("Error al modificar Contraseña: " & ex.Message, MsgBoxStyle.Critical)
-            Transaca = False
+            exito = False
         Finally
             Dconx()
         End Try
 
-        Return Transaca
+        Return exito
     End Function
 
     Public Function Update_pass2(ByVal dor As Dvendedor) As Boolean
-        Dim Transaca As Boolean = False
+        Dim exito As Boolean = False
 
         Try
             Conecta()
@@ -290,20 +290,20 @@ Public Class Dvendedor : Inherits Conect
                 cmdp.Parameters.AddWithValue("@pass", Passtecnico)
                 cmdp.Parameters.AddWithValue("@id", Idtecnico)
                 '-------------------------------------------------------------------
-                Dim igual As Integer = cmdp.ExecuteNonQuery()
-                If igual <> 0 Then
+                Dim filas As Integer = cmdp.ExecuteNonQuery()
+                If filas <> 0 Then
                     MsgBox("La Contraseña se ha Cambiado con EXITO", MsgBoxStyle.ApplicationModal)
-                    Transaca = True
+                    exito = True
                 End If
             End Using
         Catch ex As Exception
             MsgBox("Error al modificar Contraseña: " & ex.Message, MsgBoxStyle.Critical)
-            Transaca = False
+            exito = False
         Finally
             Dconx()
         End Try
 
-        Return Transaca
+        Return exito
     End Function
 
     Public Function Nom_tec(ByVal dor As Dvendedor) As String

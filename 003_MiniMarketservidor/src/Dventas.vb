@@ -115,7 +115,7 @@ Public Class Dventas : Inherits Conect
     End Function
 
     Public Function Pago_ven(ByVal dor As Dventas) As Boolean
-        Dim Transaca As Boolean = False
+        Dim exito As Boolean = False
         Try
             Conectax()
             ' Actualizar cliente a 0 en la venta principal
@@ -124,23 +124,23 @@ Public Class Dventas : Inherits Conect
             Using cmdp As New MySql.Data.MySqlClient.MySqlCommand(sqlUpdateVenta, connx)
                 cmdp.Parameters.AddWithValue("@id", Idventa)
                 '-------------------------------------------------------------------
-                Dim igual As Integer = cmdp.ExecuteNonQuery()
-                If igual <> 0 Then
-                    Transaca = True
+                Dim filas As Integer = cmdp.ExecuteNonQuery()
+                If filas <> 0 Then
+                    exito = True
                 End If
             End Using
 
         Catch ex As Exception
             MsgBox("Error al registrar el Pago : " & ex.Message, MsgBoxStyle.Critical)
-            Transaca = False
+            exito = False
         Finally
             Dconx()
         End Try
-        Return Transaca
+        Return exito
     End Function
 
     Public Function Insertar_cob(ByVal dor As Dventas) As Boolean
-        Dim Transaca As Boolean = False
+        Dim exito As Boolean = False
         Dim Fechareg As String = DateTime.Now.ToString("yyyy-MM-dd HH:mm:ss")
 
         Conectax()
@@ -154,20 +154,20 @@ Public Class Dventas : Inherits Conect
                 cmdp.Parameters.AddWithValue("@fp", Fpventa)
                 cmdp.Parameters.AddWithValue("@tot", Totventa)
 
-                Dim igual As Integer = cmdp.ExecuteNonQuery()
+                Dim filas As Integer = cmdp.ExecuteNonQuery()
 
-                If igual <> 0 Then
-                    Transaca = True
+                If filas <> 0 Then
+                    exito = True
                 End If
             End Using
 
         Catch ex As Exception
             MsgBox("Error al registrar el Cobro: " & ex.Message, MsgBoxStyle.Critical)
-            Transaca = False
+            exito = False
         Finally
             Dconx()
         End Try
-        Return Transaca
+        Return exito
     End Function
 
     Public Function venta_ticket(idv As Integer) As DataTable
