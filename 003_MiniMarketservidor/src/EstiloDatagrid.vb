@@ -60,9 +60,9 @@ Public Class EstiloDatagrid
 
         '----------Verificar tipo de dato de columnas-------------------
 
-        Dim Stringcentrado As New DataGridViewCellStyle
-        Stringcentrado.Alignment = DataGridViewContentAlignment.MiddleLeft
-        Stringcentrado.WrapMode = DataGridViewTriState.False
+        Dim celdatexto As New DataGridViewCellStyle
+        celdatexto.Alignment = DataGridViewContentAlignment.MiddleLeft
+        celdatexto.WrapMode = DataGridViewTriState.False
 
         Dim celdafecha As New DataGridViewCellStyle
         ' The / is replaced by the current culture's date separator.
@@ -85,7 +85,7 @@ Public Class EstiloDatagrid
         For Each col As DataGridViewColumn In dg.Columns
 
             If col.ValueType Is GetType(String) Then
-                col.DefaultCellStyle = Stringcentrado
+                col.DefaultCellStyle = celdatexto
             End If
 
             If col.ValueType Is GetType(Date) Then

@@ -62,9 +62,9 @@ Public Class Estilodgv
 
         '----------Verificar tipo de dato de columnas-------------------
 
-        Dim Stringcentrado As New DataGridViewCellStyle
-        Stringcentrado.Alignment = DataGridViewContentAlignment.MiddleLeft
-        Stringcentrado.WrapMode = DataGridViewTriState.False
+        Dim celdatexto As New DataGridViewCellStyle
+        celdatexto.Alignment = DataGridViewContentAlignment.MiddleLeft
+        celdatexto.WrapMode = DataGridViewTriState.False
 
 
         Dim celdafecha As New DataGridViewCellStyle
@@ -81,7 +81,7 @@ Public Class Estilodgv
         For Each col As DataGridViewColumn In dg.Columns
 
             If col.ValueType Is GetType(String) Then
-                col.DefaultCellStyle = Stringcentrado
+                col.DefaultCellStyle = celdatexto
             End If
 
             If col.ValueType Is GetType(Integer) Then
