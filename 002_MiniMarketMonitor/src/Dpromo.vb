@@ -143,13 +143,13 @@ Public Class Dpromo
         Return False
     End Function
 
-    Function precio_art(idp As Object) As Double
+    Function precio_art(cod As Object) As Double
         Dim pre As Double = 0
         Conectax(False)
         Try
             Dim consult As String = "SELECT * From articulos Where cod=@idp"
             Using comm As New MySqlCommand(consult, connx)
-                comm.Parameters.AddWithValue("@idp", idp)
+                comm.Parameters.AddWithValue("@idp", cod)
                 Using dropr As MySqlDataReader = comm.ExecuteReader()
                     If dropr.Read AndAlso Not IsDBNull(dropr("pvp")) Then
                         pre = Convert.ToDouble(dropr("pvp"))

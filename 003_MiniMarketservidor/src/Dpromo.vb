@@ -145,13 +145,13 @@ Public Class Dpromo
             Dconx()
         End Try
     End Function
-    Public Function precio_art(idp) As Double
+    Public Function precio_art(cod) As Double
         Dim importe As Double = 0.0
         Conectax()
         Try
             Dim consulta As String = "SELECT * From articulos Where cod=@idp"
             Using midata As MySql.Data.MySqlClient.MySqlCommand = New MySql.Data.MySqlClient.MySqlCommand(consulta, connx)
-                midata.Parameters.AddWithValue("@idp", idp)
+                midata.Parameters.AddWithValue("@idp", cod)
                 Using minireader As MySql.Data.MySqlClient.MySqlDataReader = midata.ExecuteReader()
                     If minireader.Read AndAlso Not IsDBNull(minireader("pvp")) Then
                         importe = Convert.ToDouble(minireader("pvp"))

@@ -13,7 +13,7 @@ Public Class Inicio
     Private ttel As String
     Private tdire As String
     Private tciu As String
-    Private tema As String
+    Private temail As String
     Private usur As String
     Private pass As String
     Dim serie As String
@@ -107,11 +107,11 @@ Public Class Inicio
         ttel = telfono.Text
         tdire = direccion.Text
         tciu = ciudad.Text
-        tema = email.Text
+        temail = email.Text
         usur = ususario.Text
         pass = TextBox2.Text
         Dim ts As New Lvendedor
-        ts.New_tec(1, tnom, ttel, tdire, tciu, tema, usur, pass, 1)
+        ts.New_tec(1, tnom, ttel, tdire, tciu, temail, usur, pass, 1)
 
         Dim partes() As String = tnom.Split(" "c)
 

@@ -262,8 +262,8 @@ Public Class SplashForm
         LogDebug("ConfigurarRedLocal: Iniciado")
         Try
             ' 1. Detectar permisos de Administrador
-            Dim identity As New System.Security.Principal.WindowsPrincipal(System.Security.Principal.WindowsIdentity.GetCurrent())
-            Dim isAdmin As Boolean = identity.IsInRole(System.Security.Principal.WindowsBuiltInRole.Administrator)
+            Dim principal As New System.Security.Principal.WindowsPrincipal(System.Security.Principal.WindowsIdentity.GetCurrent())
+            Dim isAdmin As Boolean = principal.IsInRole(System.Security.Principal.WindowsBuiltInRole.Administrator)
             LogDebug("ConfigurarRedLocal: isAdmin = " & isAdmin.ToString())
 
             ' 2. Script de comprobación (sin permisos)

@@ -213,8 +213,8 @@ Public Class inicio_admin
         Try
             ' Only MSACCESS processes without a window title are ended; those with a visible
             ' window are left running. Errors such as access denied are ignored.
-            For Each nombre As Process In System.Diagnostics.Process.GetProcessesByName("MSACCESS")
-                If nombre.MainWindowTitle = "" Then nombre.Kill()
+            For Each proceso As Process In System.Diagnostics.Process.GetProcessesByName("MSACCESS")
+                If proceso.MainWindowTitle = "" Then proceso.Kill()
             Next
         Catch ex As Exception
         End Try
