@@ -34,12 +34,12 @@ Public Class Cajas
 
         If dt.Rows.Count > 0 Then
             DataGridView1.DataSource = dt
-            Dim fecha As New DataGridViewTextBoxColumn
-            fecha.Name = "Vendedor"
-            fecha.HeaderText = "Vendedor"
-            fecha.Width = 100
+            Dim colVendedor As New DataGridViewTextBoxColumn
+            colVendedor.Name = "Vendedor"
+            colVendedor.HeaderText = "Vendedor"
+            colVendedor.Width = 100
 
-            DataGridView1.Columns.Add(fecha)
+            DataGridView1.Columns.Add(colVendedor)
 
             Dim ESTILO As New EstiloDatagrid(DataGridView1)
             DataGridView1.RowsDefaultCellStyle.BackColor = Color.LightBlue
@@ -57,14 +57,14 @@ Public Class Cajas
             DataGridView1.Columns(5).Visible = False
         End If
 
-        Dim ide = New Lvendedor()
+        Dim vendedor = New Lvendedor()
 
         For Each fila As DataGridViewRow In DataGridView1.Rows
             ' Skips the empty new-row placeholder at the bottom of the grid, whose cells hold no
             ' value.
             If fila.Cells(0).Value IsNot Nothing Then
                 idv = fila.Cells(1).Value
-                nv = ide.Nom_tec(idv)
+                nv = vendedor.Nom_tec(idv)
                 ' Index 6 is the unbound Vendedor column added after binding, so the table's own
                 ' columns keep indexes 0 to 5.
                 fila.Cells(6).Value = nv

@@ -20,13 +20,13 @@ Public Class Cerrar
     Private Sub Cerrar_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' The single quotes become part of fechaInicioFormateada so it can be pasted into each
         ' query as a string literal. Every query below depends on those quotes.
-        Dim ei As String = "'"
+        Dim comilla As String = "'"
         ' Every query filters on fecha >= this moment. If Loginp.fechalog cannot be parsed,
         ' Convert.ToDateTime throws here, before any grid is filled.
         Dim fechaInicio As DateTime = Convert.ToDateTime(Loginp.fechalog)
 
         ' Formatear la fecha de inicio como 'AAAA-MM-DD HH:MM:SS' (YYYY-MM-DD HH:MM:SS)
-        Dim fechaInicioFormateada As String = ei & fechaInicio.ToString("yyyy-MM-dd HH:mm:ss") & ei
+        Dim fechaInicioFormateada As String = comilla & fechaInicio.ToString("yyyy-MM-dd HH:mm:ss") & comilla
 
 
         Try
@@ -134,10 +134,10 @@ Public Class Cerrar
                     ' filling the rest.
                     Try
                         ' Obtener el id desde la fila
-                        Dim idf As Integer = Convert.ToInt32(row("para"))
+                        Dim idVendedor As Integer = Convert.ToInt32(row("para"))
 
                         ' Llamar a Nom_tec con el valor id
-                        Dim nomt As String = vendedor.Nom_tec(idf)
+                        Dim nomt As String = vendedor.Nom_tec(idVendedor)
 
                         ' Asignar el resultado a la nueva columna
                         If Not String.IsNullOrEmpty(nomt) Then
@@ -197,16 +197,16 @@ Public Class Cerrar
             ' exactly six columns. It expects the amount at index 4, the value compared to 1 at
             ' index 5, and forma at index 6.
             Dim sqlQuery As String = "SELECT pagos.*, f_pago.forma FROM pagos INNER JOIN f_pago ON pagos.fp = f_pago.Id WHERE pagos.fecha >= " & fechaInicioFormateada
-            Dim dtTCl As DataTable = New DataTable()
+            Dim dtPagos As DataTable = New DataTable()
 
             ' Llamar selectdt para obtener los datos
-            dtTCl = selectdt(sqlQuery)
+            dtPagos = selectdt(sqlQuery)
 
             ' Verificar si se obtuvieron datos y asignarlos al DataGridView
-            If dtTCl.Rows.Count > 0 Then
+            If dtPagos.Rows.Count > 0 Then
                 ' The grid is bound only when there are rows. With none it stays empty, and totpag
                 ' and tpc stay 0.
-                DataGridView9.DataSource = dtTCl
+                DataGridView9.DataSource = dtPagos
 
                 ' Aplicar estilos
                 Dim Dat8 As EstiloDatagrid = New EstiloDatagrid(DataGridView9)
@@ -504,8 +504,8 @@ Public Class Cerrar
         ' The form closes before the prompt appears. Answering Yes restarts the application, and
         ' answering No runs End, which stops it at once.
         Me.Close()
-        Dim ie As Integer = MsgBox("Ingreso nuevo Turno?", MsgBoxStyle.YesNo)
-        If ie = MsgBoxResult.Yes Then
+        Dim respuesta As Integer = MsgBox("Ingreso nuevo Turno?", MsgBoxStyle.YesNo)
+        If respuesta = MsgBoxResult.Yes Then
             Application.Restart()
             Application.ExitThread()
 

@@ -160,18 +160,16 @@ Public Class Cuentas
         If DgvCli.CurrentRow Is Nothing Then Exit Sub
         Dim fila As Integer = DgvCli.CurrentRow.Index
         Dim tot As Double = Convert.ToDouble(DgvCli.Item(3, fila).Value)
-        ' Here idv holds the sale Id from column 0, not the seller id that the idv field holds in
-        ' the loops.
-        Dim idv As Integer = Convert.ToInt32(DgvCli.Item(0, fila).Value)
+        Dim idVenta As Integer = Convert.ToInt32(DgvCli.Item(0, fila).Value)
         Dim ven As New Lvendedor
-        Dim nv As String = Convert.ToInt32(DgvCli.Item(1, fila).Value)
-        Me.ven.Text = ven.Nom_tec(nv)
-        Me.Venta.Text = idv
+        Dim idVendedor As String = Convert.ToInt32(DgvCli.Item(1, fila).Value)
+        Me.ven.Text = ven.Nom_tec(idVendedor)
+        Me.Venta.Text = idVenta
         Fecha.Text = Format(CType(DgvCli.Item(2, fila).Value, Date), "dd/MM/yyyy  HH:mm")
         totalv.Text = tot.ToString("C")
         ' The item grid assumes the prod layout has at least nine columns. Columns 0, 1, 3 and 8
         ' are hidden, and 2 and 4 to 7 are shown.
-        Dim consd = "select * from prod where idv=" & idv
+        Dim consd = "select * from prod where idv=" & idVenta
         Dim dt As New DataTable
         dt = selectdt(consd)
         If dt.Rows.Count > 0 Then
@@ -223,18 +221,18 @@ Public Class Cuentas
     Private Sub fpvm_SelectionChangeCommitted(sender As Object, e As EventArgs) Handles fpvm.SelectionChangeCommitted
         Dim nfp As New Lf_pago
         Dim rec As MySql.Data.MySqlClient.MySqlDataReader
-        ' pago stays 0 when the method has no row, and then no surcharge is applied.
+        ' recargo stays 0 when the method has no row, and then no surcharge is applied.
         rec = nfp.Rec_fp(fpvm.SelectedValue)
-        Dim pago As Double
+        Dim recargo As Double
         If rec.Read Then
             Dim recx As String = rec.Item("rec")
-            pago = recx
+            recargo = recx
         End If
         ' The reader is closed before leaving, even when it returned no row.
         rec.Close()
         ' tap.Text is converted to a number; text that is not numeric gives 0, so saving stays off.
         Double.TryParse(tap.Text, totmix)
-        If pago = 0 Then
+        If recargo = 0 Then
             totcob.Text = totmix.ToString("C")
             resto = saldo - totmix
             totfp = totmix
@@ -243,7 +241,7 @@ Public Class Cuentas
             ' With a surcharge percentage, the amount to collect grows but the balance drops only
             ' by the typed amount. For example, typing 1000 with a rec of 10 gives 1100 to
             ' collect, and a saldo of 5000 leaves 4000.
-            totco = totmix + ((totmix * pago) / 100)
+            totco = totmix + ((totmix * recargo) / 100)
             resto = saldo - totmix
             totcob.Text = totco.ToString("C")
             totfp = totco

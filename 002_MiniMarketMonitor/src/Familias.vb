@@ -95,7 +95,7 @@ Public Class Familias
     End Sub
 
     Private Sub guardarf_Click(sender As Object, e As EventArgs) Handles guardarf.Click
-        Dim insnum As New Lfamilia
+        Dim lfam As New Lfamilia
 
         ' The checkbox is stored as 1 or 0.
         If Me.cont.Checked Then
@@ -107,9 +107,9 @@ Public Class Familias
         ' Val is 1 after Nueva and 2 after Editar. Any other value saves nothing, yet the grid
         ' still reloads and the buttons reset below.
         If Loginp.Val = 1 Then
-            insnum.Insertar_fam(Me.familia.Text, sumf)
+            lfam.Insertar_fam(Me.familia.Text, sumf)
         ElseIf Loginp.Val = 2 Then
-            insnum.Update_fam(idf, Me.familia.Text, sumf)
+            lfam.Update_fam(idf, Me.familia.Text, sumf)
         End If
 
         Dim sqlp = "select * from Familias"

@@ -57,7 +57,7 @@ Public Class Inicio
     ' Función para buscar servidores MySQL en la red local
     Private Function BuscarServidoresEnRed() As List(Of ServidorInfo)
         Dim servidoresEncontrados As New List(Of ServidorInfo)
-        Dim subredesEscaneadas As New ConcurrentDictionary(Of String, Boolean)
+        Dim ipsConPuerto3306 As New ConcurrentDictionary(Of String, Boolean)
         
         ' Obtener subredes locales del equipo
         Dim basesRed = ObtenerBasesRedLocal()
@@ -86,7 +86,7 @@ Public Class Inicio
                             If tcpClient.Connected Then
                                 ' The keys are the full addresses with port 3306 open. The Boolean
                                 ' value is never read, and TryAdd ignores duplicates.
-                                subredesEscaneadas.TryAdd(ipActual, True)
+                                ipsConPuerto3306.TryAdd(ipActual, True)
                             End If
                         End If
                     End Using
@@ -97,7 +97,7 @@ Public Class Inicio
         Next
 
         ' Probar conexión MySQL para cada IP encontrada con puerto abierto
-        For Each ip In subredesEscaneadas.Keys
+        For Each ip In ipsConPuerto3306.Keys
             ' This loop must stay sequential because each probe rewrites the shared Loginp.pathbd.
             ' The Finally restores it whether the probe succeeds, fails or throws.
             Dim pathOriginal = Loginp.pathbd

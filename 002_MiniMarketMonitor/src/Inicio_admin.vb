@@ -192,8 +192,8 @@ Public Class inicio_admin
         Try
             ' Only Access processes without a window title are ended, so Access windows the user
             ' has open stay. Failures are ignored so closing still proceeds.
-            Dim acessproc() As System.Diagnostics.Process = System.Diagnostics.Process.GetProcessesByName("MSACCESS")
-            For Each proceso As System.Diagnostics.Process In acessproc
+            Dim procesosAccess() As System.Diagnostics.Process = System.Diagnostics.Process.GetProcessesByName("MSACCESS")
+            For Each proceso As System.Diagnostics.Process In procesosAccess
                 If proceso.MainWindowTitle = "" Then
                     proceso.Kill()
                 End If

@@ -136,9 +136,9 @@ Public Class MercadoPago
         Try
             Conecta()
             Dim sql As String = "SELECT * FROM mp_config WHERE id=@id"
-            Dim conn As New MySqlCommand(sql, Global.MiniMarket_Monitor.Conect.conn)
-            conn.Parameters.AddWithValue("@id", 1)
-            Dim rdrx As MySqlDataReader = conn.ExecuteReader
+            Dim cmd As New MySqlCommand(sql, Global.MiniMarket_Monitor.Conect.conn)
+            cmd.Parameters.AddWithValue("@id", 1)
+            Dim rdrx As MySqlDataReader = cmd.ExecuteReader
             If rdrx.Read() Then
                 Loginp.token = rdrx("AccessToken").ToString
                 Loginp.userid = rdrx("UserID").ToString
@@ -174,9 +174,9 @@ Public Class MercadoPago
         Try
             Conecta()
             Dim sql As String = "SELECT * FROM mp_cajas WHERE id=@caja"
-            Dim conn As New MySqlCommand(sql, Global.MiniMarket_Monitor.Conect.conn)
-            conn.Parameters.AddWithValue("@caja", Cajaid)
-            Dim rdrx As MySqlDataReader = conn.ExecuteReader
+            Dim cmd As New MySqlCommand(sql, Global.MiniMarket_Monitor.Conect.conn)
+            cmd.Parameters.AddWithValue("@caja", Cajaid)
+            Dim rdrx As MySqlDataReader = cmd.ExecuteReader
             If rdrx.Read() Then
                 Loginp.storeid = rdrx("SucursalID").ToString
                 Loginp.externalid = rdrx("ExternalIDCaja").ToString
@@ -204,9 +204,9 @@ Public Class MercadoPago
         Try
             Conecta()
             Dim sql As String = "SELECT * FROM mp_equipos_cajas WHERE equipo=@caja"
-            Dim conn As New MySqlCommand(sql, Global.MiniMarket_Monitor.Conect.conn)
-            conn.Parameters.AddWithValue("@caja", Cajamp)
-            Dim rdrx As MySqlDataReader = conn.ExecuteReader
+            Dim cmd As New MySqlCommand(sql, Global.MiniMarket_Monitor.Conect.conn)
+            cmd.Parameters.AddWithValue("@caja", Cajamp)
+            Dim rdrx As MySqlDataReader = cmd.ExecuteReader
             If rdrx.Read() Then
                 Loginp.mpcaja = rdrx("caja").ToString
                 Loginp.idcaja = rdrx("id")
