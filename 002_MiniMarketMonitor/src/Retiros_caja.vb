@@ -72,20 +72,20 @@ Public Class Retiros_caja
 
     Private Sub DataGridView2_Click(sender As Object, e As EventArgs) Handles DataGridView2.Click
         Dim index As Integer
-        Dim totcosto As Double
-        Dim codprov, vend As Integer
+        Dim importe As Double
+        Dim idTicket, vend As Integer
 
         ' A click with no current row, such as on an empty grid, does nothing.
         If DataGridView2.CurrentRow Is Nothing Then Exit Sub
         index = DataGridView2.CurrentRow.Index
-        totcosto = Convert.ToDouble(DataGridView2.Item(5, index).Value)
-        codprov = DataGridView2.Item(0, index).Value
+        importe = Convert.ToDouble(DataGridView2.Item(5, index).Value)
+        idTicket = DataGridView2.Item(0, index).Value
         vend = DataGridView2.Item(1, index).Value
         ' Column 3 is matched against the combo's ValueMember "Id".
         Cbpara.SelectedValue = DataGridView2.Item(3, index).Value
         Fecha.Text = Format(CDate(DataGridView2.Item(2, index).Value), "dd/MM/yyyy")
         conc.Text = DataGridView2.Item(4, index).Value
-        tot.Text = totcosto.ToString("C")
+        tot.Text = importe.ToString("C")
         Dim l As New Lvendedor
         ven.Text = l.Nom_tec(vend)
         nuevo.Visible = True

@@ -52,7 +52,7 @@ Public Class Ventas
         Panelcontado.Visible = False
         Panelmixto.Visible = False
         PanelImp.Visible = False
-        Dim designer As New EstiloDatagridpro(DgvVen)
+        Dim estilo As New EstiloDatagridpro(DgvVen)
         DgvVen.RowsDefaultCellStyle.BackColor = Color.LightBlue
         DgvVen.AlternatingRowsDefaultCellStyle.BackColor = Color.LightGray
         ' DgvVen columns are 0 code, 1 quantity, 2 description, 3 unit price, 4 amount, 5 family
@@ -137,7 +137,7 @@ Public Class Ventas
             dt = Funciones.selectdt(sqlv)
             If dt.Rows.Count > 0 Then
                 DvArt.DataSource = dt
-                Dim designer As New EstiloDatagrid(DvArt)
+                Dim estilo As New EstiloDatagrid(DvArt)
                 DvArt.RowsDefaultCellStyle.BackColor = Color.LightBlue
                 DvArt.AlternatingRowsDefaultCellStyle.BackColor = Color.LightGray
                 DvArt.SelectionMode = DataGridViewSelectionMode.CellSelect
@@ -185,7 +185,7 @@ Public Class Ventas
             dt = Funciones.selectdt(sqlv)
             If dt.Rows.Count > 0 Then
                 DgvFp.DataSource = dt
-                Dim designer As New EstiloDatagrid(DgvFp)
+                Dim estilo As New EstiloDatagrid(DgvFp)
                 DgvFp.RowsDefaultCellStyle.BackColor = Color.LightBlue
                 DgvFp.AlternatingRowsDefaultCellStyle.BackColor = Color.LightGray
                 DgvFp.SelectionMode = DataGridViewSelectionMode.CellSelect
@@ -248,13 +248,13 @@ Public Class Ventas
                     End If
                 Else
                     codigo = Convert.ToString(ingcod.Text)
-                    item(codigo)
+                    AgregarArticulo(codigo)
                 End If
             End If
         Else
             If e.KeyCode = Keys.Enter Then
                 codigo = Convert.ToString(ingcod.Text)
-                item(codigo)
+                AgregarArticulo(codigo)
             End If
         End If
     End Sub
@@ -496,24 +496,23 @@ Public Class Ventas
                         ' Family 0 marks a promotional bundle. Stock is taken from each of its
                         ' components, not from the bundle code.
                         If CInt(fila.Cells(5).Value) = 0 Then 'Es promo
-                            Dim dpromo As New Darticulos()
                             Dim dt2 As New Data.DataTable
                             dt2 = Funciones.selectdt("Select cod, can From promo where idp='" & MySqlHelper.EscapeString(CStr(fila.Cells(0).Value)) & "'")
 
                             For Each Fila2 As DataRow In dt2.Rows
-                                Dim ip As String = Fila2(0).ToString
-                                Dim ic As Double = Fila2(1)
+                                Dim codComponente As String = Fila2(0).ToString
+                                Dim canPorPromo As Double = Fila2(1)
                                 ' Component stock drops by quantity per bundle times bundles sold.
                                 ' For example, 2 per bundle times 3 bundles removes 6.
-                                Dim iv As Double = CInt(fila.Cells(1).Value) * ic
-                                Dim lst As New Larticulos()
-                                lst.Update_artstkmen(ip, iv)
+                                Dim canDescontar As Double = CInt(fila.Cells(1).Value) * canPorPromo
+                                Dim lart As New Larticulos()
+                                lart.Update_artstkmen(codComponente, canDescontar)
                             Next
                         Else
-                            Dim lst As New Larticulos()
+                            Dim lart As New Larticulos()
                             ' Weighed rows reduce stock by the fractional weight. Counted rows
                             ' reduce it by units.
-                            lst.Update_artstkmen(fila.Cells(0).Value, fila.Cells(1).Value)
+                            lart.Update_artstkmen(fila.Cells(0).Value, fila.Cells(1).Value)
                         End If
                     End If
                 Catch ex As Exception
@@ -804,7 +803,7 @@ Public Class Ventas
             If dt.Rows.Count > 0 Then
                 Dgvcli.DataSource = bsClientes
 
-                Dim designer As New EstiloDatagrid(Dgvcli)
+                Dim estilo As New EstiloDatagrid(Dgvcli)
                 Dgvcli.RowsDefaultCellStyle.BackColor = Color.LightBlue
                 Dgvcli.AlternatingRowsDefaultCellStyle.BackColor = Color.LightGray
                 Dgvcli.SelectionMode = DataGridViewSelectionMode.CellSelect
@@ -840,12 +839,12 @@ Public Class Ventas
 
     Private Sub pcvm_TextChanged(sender As Object, e As EventArgs) Handles pcvm.TextChanged
         If pcvm.Text <> "" Then
-            Dim int1 As Double = 0
-            If Double.TryParse(pcvm.Text, int1) Then
+            Dim pagoContado As Double = 0
+            If Double.TryParse(pcvm.Text, pagoContado) Then
                 ' The balance is total minus cash paid. Text in currency format, such as the
                 ' initial value, does not parse, so the balance stays blank until a plain number
                 ' is typed.
-                totmix = totalsum - int1
+                totmix = totalsum - pagoContado
                 svm.Text = totmix.ToString("C")
             Else
                 svm.Text = ""
@@ -1050,10 +1049,10 @@ Public Class Ventas
         For Each fila As DataGridViewRow In DgvVen.Rows
             If Not fila.IsNewRow Then
                 Dim valorCantidad = fila.Cells(1).Value
-                Dim valorParamatrix = fila.Cells(6).Value
+                Dim valorPesable = fila.Cells(6).Value
 
-                If valorCantidad IsNot Nothing AndAlso valorParamatrix IsNot Nothing Then
-                    If valorParamatrix.ToString() = "1" Then
+                If valorCantidad IsNot Nothing AndAlso valorPesable IsNot Nothing Then
+                    If valorPesable.ToString() = "1" Then
                         sumaTotal += 1
                     Else
                         sumaTotal += CInt(valorCantidad)
@@ -1076,7 +1075,7 @@ Public Class Ventas
     ''' An article found in the catalogue either raises the quantity of its existing row by 1 or
     ''' adds a new counted row. An unknown code adds nothing, but the totals are still rebuilt.
     ''' </summary>
-    Private Sub item(codigo As Object)
+    Private Sub AgregarArticulo(codigo As Object)
 
         Dim lart As New Larticulos()
         Dim r As MySqlDataReader
@@ -1163,7 +1162,7 @@ Public Class Ventas
         Dim sqlv As String = "SELECT articulos.cod, promo.can, articulos.des FROM promo Inner Join articulos On promo.cod = articulos.cod WHERE promo.idp = '" & MySqlHelper.EscapeString(idp) & "'"
         dgvSubDetalle.DataSource = Funciones.selectdt(sqlv)
 
-        Dim designer As New EstiloDatagridpro(dgvSubDetalle)
+        Dim estilo As New EstiloDatagridpro(dgvSubDetalle)
         dgvSubDetalle.RowsDefaultCellStyle.BackColor = Color.LightBlue
         dgvSubDetalle.AlternatingRowsDefaultCellStyle.BackColor = Color.LightGray
         dgvSubDetalle.Columns(0).Width = 100

@@ -68,13 +68,13 @@ Public Class ver_v
         ' A click on an empty grid leaves no current row.
         If dgvvent.CurrentRow Is Nothing Then Return
         Dim dg As Integer = dgvvent.CurrentRow.Index
-        Dim idventa As Double = Convert.ToDouble(dgvvent.Item((3), dg).Value)
+        Dim totalVenta As Double = Convert.ToDouble(dgvvent.Item((3), dg).Value)
         idv = dgvvent.Item((0), dg).Value
         ' The seller shown is the logged-in user, not a value from the selected row.
         ven.Text = Loginp.nombre
         Venta.Text = idv
         Fecha.Text = Format(CDate(dgvvent.Item((2), dg).Value), "dd/MM/yyyy  HH:mm")
-        totalv.Text = idventa.ToString("C")
+        totalv.Text = totalVenta.ToString("C")
         ' Column 4 is hidden in the grid but still holds the payment method id used for the
         ' lookup.
         fpg = dgvvent.Item((4), dg).Value

@@ -17,7 +17,7 @@ Public Class verventas
 
             If dt.Rows.Count > 0 Then
                 dgvvent.DataSource = dt
-                Dim actualizar = New EstiloDatagrid(dgvvent)
+                Dim estilo = New EstiloDatagrid(dgvvent)
                 dgvvent.RowsDefaultCellStyle.BackColor = Color.LightBlue
                 dgvvent.AlternatingRowsDefaultCellStyle.BackColor = Color.LightGray
                 dgvvent.SelectionMode = DataGridViewSelectionMode.FullRowSelect
@@ -60,19 +60,19 @@ Public Class verventas
     Private Sub dgvvent_Click(sender As Object, e As EventArgs) Handles dgvvent.Click
         ' CurrentRow is Nothing when the grid has no rows.
         If dgvvent.CurrentRow Is Nothing Then Exit Sub
-        Dim top = dgvvent.CurrentRow.Index
+        Dim fila = dgvvent.CurrentRow.Index
 
-        Dim totalven As Double = Convert.ToDouble(dgvvent(3, top).Value)
-        idv = dgvvent(0, top).Value
+        Dim totalven As Double = Convert.ToDouble(dgvvent(3, fila).Value)
+        idv = dgvvent(0, fila).Value
         ' The seller shown is the logged-in user, not a value read from the sale row.
         ven.Text = Loginp.nombre
         Venta.Text = idv
-        Dim fechaVariable As Date = dgvvent(2, top).Value
+        Dim fechaVariable As Date = dgvvent(2, fila).Value
         Dim FormatoFecha As String = Format(fechaVariable, "dd/MM/yyyy  HH:mm")
         Fecha.Text = FormatoFecha
         totalv.Text = totalven.ToString("C")
         ' Column 4 is hidden but still holds the payment id.
-        fpg = dgvvent(4, top).Value
+        fpg = dgvvent(4, fila).Value
 
         Dim fp1 As Lf_pago = New Lf_pago
         Dim rdf As MySqlDataReader = fp1.Rec_fp(fpg)
@@ -89,7 +89,7 @@ Public Class verventas
         ' When the sale has no items, Dgvpro is cleared.
         If dt.Rows.Count > 0 Then
             Dgvpro.DataSource = dt
-            Dim actualizar = New EstiloDatagrid(Dgvpro)
+            Dim estilo = New EstiloDatagrid(Dgvpro)
 
             Dgvpro.RowsDefaultCellStyle.BackColor = Color.LightBlue
             Dgvpro.AlternatingRowsDefaultCellStyle.BackColor = Color.LightGray
