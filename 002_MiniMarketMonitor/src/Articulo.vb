@@ -38,8 +38,7 @@ Public Class Articulo
     ''' </summary>
     Private Sub Articulo_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim prvs As String = "select * from Proveedores"
-        Dim dta As New DataTable
-        dta = Funciones.selectdt(prvs)
+        Dim dta As DataTable = Funciones.selectdt(prvs)
         Cbprov.DataSource = dta
         Cbprov.ValueMember = "Id"
         Cbprov.DisplayMember = "nom"
@@ -55,8 +54,7 @@ Public Class Articulo
         serch.Focus()
 
         Dim fams As String = "select * from Familias"
-        Dim dtf As New DataTable
-        dtf = Funciones.selectdt(fams)
+        Dim dtf As DataTable = Funciones.selectdt(fams)
         CBfam.DataSource = dtf
         CBfam.ValueMember = "Id"
         CBfam.DisplayMember = "fam"
@@ -121,8 +119,7 @@ Public Class Articulo
         query = "SELECT * FROM Articulos WHERE fam > 0 AND (cod LIKE '%" & valor.Replace("'", "''") & "%' OR des LIKE '%" & valor.Replace("'", "''") & "%')"
 
         Try
-            Dim dta As New DataTable()
-            dta = Funciones.selectdt(query)
+            Dim dta As DataTable = Funciones.selectdt(query)
 
             If dta.Rows.Count > 0 Then
                 DataGridView1.DataSource = dta

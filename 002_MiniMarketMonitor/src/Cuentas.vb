@@ -23,8 +23,7 @@ Public Class Cuentas
     Dim nt As New Lvendedor
     Private Sub Cuentas_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim cons = "select * from clientes "
-        Dim dtc As New DataTable
-        dtc = selectdt(cons)
+        Dim dtc As DataTable = selectdt(cons)
         If dtc.Rows.Count > 0 Then
             Cbclientes.DataSource = dtc
             Cbclientes.DisplayMember = "nom"
@@ -62,8 +61,7 @@ Public Class Cuentas
         idc = Cbclientes.SelectedValue
         Dim consc = "select Id, idv, fecha, tot from ventas where idc=" & idc & " order by Id desc"
         Try
-            Dim tcom As New DataTable
-            tcom = selectdt(consc)
+            Dim tcom As DataTable = selectdt(consc)
             If tcom.Rows.Count > 0 Then
                 DgvCli.DataSource = tcom
                 Dim vv As New DataGridViewTextBoxColumn
@@ -108,8 +106,7 @@ Public Class Cuentas
         Tcomp.Text = totc.ToString("C")
         Dim conp = "select id, idv, fecha, TOT from pagoscc where IDC=" & idc & " order by Id desc"
         Try
-            Dim tcomp As New DataTable
-            tcomp = selectdt(conp)
+            Dim tcomp As DataTable = selectdt(conp)
             If tcomp.Rows.Count > 0 Then
                 Dgvp.DataSource = tcomp
                 Dim vv As New DataGridViewTextBoxColumn
@@ -170,8 +167,7 @@ Public Class Cuentas
         ' The item grid assumes the prod layout has at least nine columns. Columns 0, 1, 3 and 8
         ' are hidden, and 2 and 4 to 7 are shown.
         Dim consd = "select * from prod where idv=" & idVenta
-        Dim dt As New DataTable
-        dt = selectdt(consd)
+        Dim dt As DataTable = selectdt(consd)
         If dt.Rows.Count > 0 Then
             Dgvpro.DataSource = dt
             Dim dgtcom As New EstiloDatagrid(Dgvpro)
@@ -267,8 +263,7 @@ Public Class Cuentas
         Dgvp.Columns.Clear()
 
         Try
-            Dim tcomp As New DataTable
-            tcomp = selectdt(conp)
+            Dim tcomp As DataTable = selectdt(conp)
             If tcomp.Rows.Count > 0 Then
                 Dgvp.DataSource = tcomp
                 Dim vv As New DataGridViewTextBoxColumn

@@ -13,8 +13,7 @@ Public Class P_realizados
         ' first.
         Dim s As String = "SELECT pagos.*, f_pago.forma FROM pagos INNER JOIN f_pago ON pagos.fp = f_pago.Id WHERE pagos.fecha >= " & dateFrom & " AND pagos.fecha <= " & dateTo
 
-        Dim dt1 As New DataTable
-        dt1 = selectdt(s)
+        Dim dt1 As DataTable = selectdt(s)
 
         ' With no rows, the grid is cleared.
         If dt1.Rows.Count > 0 Then

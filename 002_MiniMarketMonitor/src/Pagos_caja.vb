@@ -4,8 +4,7 @@ Public Class Pagos_caja
         Dim sqlForm As String
         ' Ids 2 and 3 are never offered as payment methods here.
         sqlForm = "select * from F_pago where Id <> 2 AND Id <> 3 "
-        Dim tablaForm As New DataTable
-        tablaForm = Funciones.selectdt(sqlForm)
+        Dim tablaForm As DataTable = Funciones.selectdt(sqlForm)
         CBFP.DataSource = tablaForm
         CBFP.DisplayMember = "forma"
         CBFP.ValueMember = "Id"

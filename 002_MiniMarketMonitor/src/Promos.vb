@@ -135,8 +135,7 @@ Public Class Promos
                 consulta = "SELECT cod, des, pvp, stock FROM articulos"
             End If
 
-            Dim da As New DataTable
-            da = Funciones.selectdt(consulta)
+            Dim da As DataTable = Funciones.selectdt(consulta)
 
             If da.Rows.Count > 0 Then
                 DvArt.DataSource = da

@@ -81,8 +81,7 @@ Public Class Proveedores
 
         ' Same grid setup as Proveedores_Load; keep both in step.
         Dim s As String = "select * FROM  proveedores"
-        Dim dt As New DataTable
-        dt = selectdt(s)
+        Dim dt As DataTable = selectdt(s)
 
         If dt.Rows.Count > 0 Then
 
@@ -154,8 +153,7 @@ Public Class Proveedores
 
     Private Sub Proveedores_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim s As String = "select * FROM  proveedores"
-        Dim dt As New DataTable
-        dt = selectdt(s)
+        Dim dt As DataTable = selectdt(s)
 
         ' With no rows the grid is not rebound and the column indexing below is skipped.
         If dt.Rows.Count > 0 Then

@@ -3,8 +3,7 @@ Public Class Stockmin
     Private nfi As Globalization.CultureInfo = New System.Globalization.CultureInfo("es-AR")
     Private Sub Stockmin_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim sql = "select * from Proveedores "
-        Dim dt As New DataTable
-        dt = selectdt(sql)
+        Dim dt As DataTable = selectdt(sql)
         Cbprov.DataSource = dt
         Cbprov.DisplayMember = "nom"
         Cbprov.ValueMember = "Id"
@@ -20,8 +19,7 @@ Public Class Stockmin
         DataGridView2.DataSource = Nothing
         ' For example, Stock 3 with minimo 5 is listed, but Stock 6 is not.
         Dim sql = "select *  from Articulos where prov=" & CStr(id) & " AND aviso=1 AND Stock<=minimo"
-        Dim dt As New DataTable
-        dt = selectdt(sql)
+        Dim dt As DataTable = selectdt(sql)
 
         If dt.Rows.Count > 0 Then
             DataGridView2.DataSource = dt

@@ -38,9 +38,7 @@ Public Class Vendedores
         End If
         Dim str As String
         str = "select * FROM Vendedores"
-        Dim d As DataTable
-        d = New DataTable
-        d = selectdtc(str)    ' obetener todos los registros
+        Dim d As DataTable = selectdtc(str)    ' obetener todos los registros
         ' With no rows, the grid keeps its previous data source.
         If d.Rows.Count > 0 Then
             With DataGridView1
@@ -90,9 +88,7 @@ Public Class Vendedores
             DataGridView2.DataSource = Nothing
             Dim str As String
             str = "select fecha, Concepto, Importe, Id FROM tickets where Para=@ven And Pagado=0"
-            Dim d As DataTable
-            d = New DataTable
-            d = selectdt(str)    ' obetener todos los registros
+            Dim d As DataTable = selectdt(str)    ' obetener todos los registros
             If d.Rows.Count > 0 Then
                 With DataGridView2
                     .DataSource = d
@@ -172,9 +168,7 @@ Public Class Vendedores
     Private Sub Vendedores_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim str As String
         str = "select * FROM Vendedores"
-        Dim d As DataTable
-        d = New DataTable
-        d = selectdtc(str)    ' obetener todos los registros
+        Dim d As DataTable = selectdtc(str)    ' obetener todos los registros
         If d.Rows.Count > 0 Then
             With DataGridView1
                 .DataSource = d
@@ -204,9 +198,7 @@ Public Class Vendedores
         End If
         Dim str1 As String
         str1 = "select * from nivel "
-        Dim q As DataTable
-        q = New DataTable
-        q = selectdt(str1)    ' obetener todos los registros
+        Dim q As DataTable = selectdt(str1)    ' obetener todos los registros
         Cbniv.DataSource = q
         Cbniv.DisplayMember = "nivel"
         ' niv values from column 8 must match an Id here for the combo to select them.
@@ -235,9 +227,7 @@ Public Class Vendedores
         niv = DataGridView1.Item(8, fi).Value
         Dim str As String
         str = "select * FROM Tickets where para=" & idv & " And pag=0"
-        Dim d As DataTable
-        d = New DataTable
-        d = selectdt(str)    ' obetener todos los registros
+        Dim d As DataTable = selectdt(str)    ' obetener todos los registros
         ' Bound even when empty, so a seller with none unpaid does not keep the previous one's list.
         DataGridView2.DataSource = d
         If d.Rows.Count > 0 Then

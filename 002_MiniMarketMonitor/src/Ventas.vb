@@ -133,8 +133,7 @@ Public Class Ventas
             Else
                 sqlv = "select cod, des, pvp, stock  from articulos"
             End If
-            Dim dt As New Data.DataTable
-            dt = Funciones.selectdt(sqlv)
+            Dim dt As Data.DataTable = Funciones.selectdt(sqlv)
             If dt.Rows.Count > 0 Then
                 DvArt.DataSource = dt
                 Dim estilo As New EstiloDatagrid(DvArt)
@@ -181,8 +180,7 @@ Public Class Ventas
             ' Ids 1 to 6 are set by the fixed payment buttons, so this list only offers the
             ' remaining methods.
             Dim sqlv As String = "select * from f_pago where Id > 6 AND forma like '%" & MySqlHelper.EscapeString(txtfp.Text) & "%'"
-            Dim dt As New Data.DataTable
-            dt = Funciones.selectdt(sqlv)
+            Dim dt As Data.DataTable = Funciones.selectdt(sqlv)
             If dt.Rows.Count > 0 Then
                 DgvFp.DataSource = dt
                 Dim estilo As New EstiloDatagrid(DgvFp)
@@ -496,8 +494,7 @@ Public Class Ventas
                         ' Family 0 marks a promotional bundle. Stock is taken from each of its
                         ' components, not from the bundle code.
                         If CInt(fila.Cells(5).Value) = 0 Then 'Es promo
-                            Dim dt2 As New Data.DataTable
-                            dt2 = Funciones.selectdt("Select cod, can From promo where idp='" & MySqlHelper.EscapeString(CStr(fila.Cells(0).Value)) & "'")
+                            Dim dt2 As Data.DataTable = Funciones.selectdt("Select cod, can From promo where idp='" & MySqlHelper.EscapeString(CStr(fila.Cells(0).Value)) & "'")
 
                             For Each Fila2 As DataRow In dt2.Rows
                                 Dim codComponente As String = Fila2(0).ToString
@@ -795,8 +792,7 @@ Public Class Ventas
     Private Sub CargarDatos()
         Try
             Dim sqlc As String = "select * from clientes Where hab=1"
-            Dim dt As New Data.DataTable
-            dt = Funciones.selectdt(sqlc)
+            Dim dt As Data.DataTable = Funciones.selectdt(sqlc)
 
             bsClientes.DataSource = dt
 

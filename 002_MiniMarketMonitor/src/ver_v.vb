@@ -21,8 +21,7 @@ Public Class ver_v
             ' Grid column indexes used below assume this column order: the ventas columns first,
             ' then forma as column 6. Adding or reordering ventas columns shifts every index.
             Dim csel As String = "select ventas.*, f_pago.forma from ventas inner join f_pago on ventas.idfp = f_pago.Id Where ventas.fecha >= " & desde & " AND ventas.fecha <= " & hasta
-            Dim db As New DataTable
-            db = Funciones.selectdt(csel)
+            Dim db As DataTable = Funciones.selectdt(csel)
             If db.Rows.Count > 0 Then
                 dgvvent.DataSource = db
                 Dim d As New Estilodgv(dgvvent)
@@ -88,8 +87,7 @@ Public Class ver_v
 
         'Subct
         Dim dvp As String = "select * from prod where idv=" & idv
-        Dim vdv As New DataTable
-        vdv = Funciones.selectdt(dvp)
+        Dim vdv As DataTable = Funciones.selectdt(dvp)
         ' On an empty sale Dgvpro is cleared.
         If vdv.Rows.Count > 0 Then
             Dgvpro.DataSource = vdv

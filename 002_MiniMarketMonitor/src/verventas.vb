@@ -12,8 +12,7 @@ Public Class verventas
             ' Grid column indices below rely on this column order: the ventas columns first (0 id,
             ' 2 date, 3 total, 4 payment id), then forma as column 6.
             sql0 = "SELECT ventas.*, f_pago.forma FROM ventas INNER JOIN f_pago ON ventas.idfp = f_pago.id WHERE ventas.fecha >= '" & Convert.ToDateTime(Loginp.fechalog).ToString("yyyy-MM-dd HH:mm:ss") & "'"
-            Dim dt As New DataTable
-            dt = Funciones.selectdt(sql0)
+            Dim dt As DataTable = Funciones.selectdt(sql0)
 
             If dt.Rows.Count > 0 Then
                 dgvvent.DataSource = dt
@@ -84,8 +83,7 @@ Public Class verventas
 
         Dim s As String
         s = "select * from prod where idv=" & idv
-        Dim dt As New DataTable
-        dt = Funciones.selectdt(s)
+        Dim dt As DataTable = Funciones.selectdt(s)
         ' When the sale has no items, Dgvpro is cleared.
         If dt.Rows.Count > 0 Then
             Dgvpro.DataSource = dt
