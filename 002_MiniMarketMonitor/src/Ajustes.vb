@@ -90,7 +90,6 @@ Public Class Ajustes
             Loginp.nimp = "no"
         Else
             Loginp.imp = imp
-            Loginp.nimp = Loginp.nimp
         End If
         If blz = 0 Then
             Loginp.blz = 0

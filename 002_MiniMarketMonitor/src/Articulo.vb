@@ -452,7 +452,7 @@ Public Class Articulo
         ' A count of zero, a negative count or non-numeric text shows 0 and skips the division. In
         ' that case costo keeps its last value and ps and pv are not recalculated.
         If Decimal.TryParse(costoTexto, tempCosto) AndAlso Integer.TryParse(cp.Text, tempCantidad) AndAlso tempCantidad > 0 Then
-            costo = CType(tempCosto / tempCantidad, Double)
+            costo = tempCosto / tempCantidad
             HelperMoneda.CargandoDatos = True
             cosu.Text = costo.ToString("C2")
             HelperMoneda.CargandoDatos = False

@@ -21,9 +21,8 @@ Public Class Cerrar
         ' The single quotes become part of fechaInicioFormateada so it can be pasted into each
         ' query as a string literal. Every query below depends on those quotes.
         Dim comilla As String = "'"
-        ' Every query filters on fecha >= this moment. If Loginp.fechalog cannot be parsed,
-        ' Convert.ToDateTime throws here, before any grid is filled.
-        Dim fechaInicio As DateTime = Convert.ToDateTime(Loginp.fechalog)
+        ' Every query filters on fecha >= this moment.
+        Dim fechaInicio As DateTime = Loginp.fechalog
 
         ' Formatear la fecha de inicio como 'AAAA-MM-DD HH:MM:SS' (YYYY-MM-DD HH:MM:SS)
         Dim fechaInicioFormateada As String = comilla & fechaInicio.ToString("yyyy-MM-dd HH:mm:ss") & comilla

@@ -229,7 +229,6 @@ Public Class Darticulos
     ''' returns False.
     ''' </summary>
     Public Function Insertar_art(ByVal dor As Darticulos) As Boolean
-        Dim falha As String = DateTime.Now.ToShortDateString().ToString + " " + DateTime.Now.ToLongTimeString.ToString ' fecha hora del sistema
 
         Try
             Conectax(False)

@@ -86,7 +86,7 @@ Public Class Dcierre
     Public Function Insertar_caja(dor As Dcierre) As Boolean
         ' Closing time as text in the current culture's short date and long time format. It is
         ' sent as a string for the hasta column.
-        Dim hn As String = DateTime.Now.ToShortDateString.ToString + " " + DateTime.Now.ToLongTimeString.ToString '// hora fecha del sistema
+        Dim hn As String = DateTime.Now.ToShortDateString + " " + DateTime.Now.ToLongTimeString '// hora fecha del sistema
         Dim est As Boolean = False
         Try
             Conectax(False)

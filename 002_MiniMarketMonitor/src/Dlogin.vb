@@ -67,8 +67,7 @@ Public Class Dlogin
             Dim comm As New MySqlCommand(consult, conn)
             comm.Parameters.AddWithValue("@user", Userlogin)
             comm.Parameters.AddWithValue("@pass", Passlogin)
-            Dim reader As MySqlDataReader = comm.ExecuteReader()
-            Return reader ' Retorna el DataReader con los datos obtenidos
+            Return comm.ExecuteReader() ' Retorna el DataReader con los datos obtenidos
         Catch ex As Exception
             MsgBox("Error al obtener Datos de login: " & ex.Message, MsgBoxStyle.Critical)
             Dcon()
@@ -122,8 +121,7 @@ Public Class Dlogin
             Dim comm As New MySqlCommand(consult, connx)
             comm.Parameters.AddWithValue("@ven", Loginp.id)
             comm.Parameters.AddWithValue("@cerrado", 0)
-            Dim reader As MySqlDataReader = comm.ExecuteReader()
-            Return reader ' Retorna el DataReader con los datos obtenidos
+            Return comm.ExecuteReader() ' Retorna el DataReader con los datos obtenidos
         Catch ex As Exception
             MsgBox("Error al obtener Logueos: " & ex.Message, MsgBoxStyle.Critical)
             Dconx()
@@ -162,8 +160,7 @@ Public Class Dlogin
             Dim consult As String = "SELECT * FROM logueos WHERE cerrado=@cerrado"
             Dim comm As New MySqlCommand(consult, connx)
             comm.Parameters.AddWithValue("@cerrado", 0)
-            Dim reader As MySqlDataReader = comm.ExecuteReader()
-            Return reader
+            Return comm.ExecuteReader()
         Catch ex As Exception
             MsgBox("Error al obtener Logueos del Servidor: " & ex.Message, MsgBoxStyle.Critical)
             Dconx()

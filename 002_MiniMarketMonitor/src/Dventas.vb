@@ -87,11 +87,10 @@ Public Class Dventas
                 comando.Parameters.AddWithValue("@tot", Totventa)
                 comando.Parameters.AddWithValue("@idfp", Fpventa)
                 comando.Parameters.AddWithValue("@idc", Idcventa)
-                Dim filasAfectadas As Integer = comando.ExecuteNonQuery()
+                comando.ExecuteNonQuery()
             End Using
             Using LastInsertID As New MySqlCommand("SELECT LAST_INSERT_ID()", connx)
-                Dim ventaId As Integer = Convert.ToInt32(LastInsertID.ExecuteScalar())
-                registroNumero = ventaId
+                registroNumero = Convert.ToInt32(LastInsertID.ExecuteScalar())
             End Using
         Catch ex As Exception
             MsgBox("Error: " & ex.Message, MsgBoxStyle.ApplicationModal)

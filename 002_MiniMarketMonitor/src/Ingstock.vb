@@ -78,7 +78,7 @@ Public Class Ingstock
     End Sub
     Private Sub codigo_KeyDown(sender As Object, e As KeyEventArgs) Handles codigo.KeyDown
         If e.KeyCode = Keys.Enter Then
-            arti = Convert.ToString(codigo.Text)
+            arti = codigo.Text
             Dim art As New Larticulos
             Dim dr As MySqlDataReader = art.Busca_art(arti)
             ' When no product matches, the fields keep the values from the previous lookup.

@@ -7,18 +7,15 @@ Public Class OrdernarTotal
 
     Public Function ObtenerTotalNombre(ByVal totalItem As String) As String
         Dim pos As Integer = totalItem.LastIndexOfAny(delimitador)
-        Dim res As String = If(pos < 0, totalItem, totalItem.Substring(0, pos))
-        Return res
+        Return If(pos < 0, totalItem, totalItem.Substring(0, pos))
     End Function
 
     Public Function ObtenerTotalCantidad(ByVal totalItem As String) As String
-        Dim res As String = totalItem.Substring(totalItem.LastIndexOfAny(delimitador) + 1)
-        Return res
+        Return totalItem.Substring(totalItem.LastIndexOfAny(delimitador) + 1)
     End Function
 
     Public Function GenerarTotal(ByVal totalName As String, ByVal price As String) As String
-        Dim res As String = totalName & delimitador(0) & price
-        Return res
+        Return totalName & delimitador(0) & price
     End Function
 
 End Class

@@ -212,7 +212,7 @@ Public Class Ventas
         If Loginp.blz = 1 Then
             If e.KeyCode = Keys.Enter Then
                 'busqueda de producto en comparcas 
-                cod = Convert.ToString(ingcod.Text)
+                cod = ingcod.Text
                 ' Scale barcode layout when the first two characters match Loginp.pre: characters
                 ' 2-4 are the product code and 5-11 the weight. Input needs at least 2 characters,
                 ' and at least 13 when the prefix matches, or Substring throws.
@@ -245,13 +245,13 @@ Public Class Ventas
                         ingcod.Focus()
                     End If
                 Else
-                    codigo = Convert.ToString(ingcod.Text)
+                    codigo = ingcod.Text
                     AgregarArticulo(codigo)
                 End If
             End If
         Else
             If e.KeyCode = Keys.Enter Then
-                codigo = Convert.ToString(ingcod.Text)
+                codigo = ingcod.Text
                 AgregarArticulo(codigo)
             End If
         End If

@@ -9,13 +9,11 @@ Public Class ver_v
     Dim nv As String
 
     Private Sub buscar_Click(sender As Object, e As EventArgs) Handles buscar.Click
-        Dim primerValor As String = "'"
         ' Invariant culture keeps the date as yyyy-MM-dd whatever the Windows locale. Starting at
         ' 00:00:00 and ending at 23:59:59 makes both chosen days count in full.
-        Dim desde As String = primerValor & DateTimePicker1.Value.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & " 00:00:00" & "'"
+        Dim desde As String = "'" & DateTimePicker1.Value.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & " 00:00:00" & "'"
 
-        Dim segundoValor As String = "'"
-        Dim hasta As String = segundoValor & DateTimePicker2.Value.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & " 23:59:59" & "'"
+        Dim hasta As String = "'" & DateTimePicker2.Value.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & " 23:59:59" & "'"
 
         Try
             ' Grid column indexes used below assume this column order: the ventas columns first,

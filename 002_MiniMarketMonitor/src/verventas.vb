@@ -11,7 +11,7 @@ Public Class verventas
             Dim sql0 As String
             ' Grid column indices below rely on this column order: the ventas columns first (0 id,
             ' 2 date, 3 total, 4 payment id), then forma as column 6.
-            sql0 = "SELECT ventas.*, f_pago.forma FROM ventas INNER JOIN f_pago ON ventas.idfp = f_pago.id WHERE ventas.fecha >= '" & Convert.ToDateTime(Loginp.fechalog).ToString("yyyy-MM-dd HH:mm:ss") & "'"
+            sql0 = "SELECT ventas.*, f_pago.forma FROM ventas INNER JOIN f_pago ON ventas.idfp = f_pago.id WHERE ventas.fecha >= '" & Loginp.fechalog.ToString("yyyy-MM-dd HH:mm:ss") & "'"
             Dim dt As DataTable = Funciones.selectdt(sql0)
 
             If dt.Rows.Count > 0 Then
@@ -119,8 +119,7 @@ Public Class verventas
 
     Private Sub Bimp_Click(sender As Object, e As EventArgs) Handles Bimp.Click
         'IMPRIMIR la VENTA
-        Dim v As Integer = idv
         ' idv is 0 until a sale has been clicked.
-        TicketPrinter.ImprimirTicket(v)
+        TicketPrinter.ImprimirTicket(idv)
     End Sub
 End Class

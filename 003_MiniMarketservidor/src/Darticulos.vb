@@ -200,7 +200,6 @@ Public Class Darticulos
     End Property
     ' Funcion Insertar_art
     Public Function Insertar_art(dor As Darticulos) As Boolean
-        Dim fecha As String = DateTime.Now.ToShortDateString & " " & DateTime.Now.ToLongTimeString
         Try
             ' Se establece la conexión a la base de datos
             Conectax()

@@ -70,7 +70,6 @@ Public Class Dbackup
                                 columnas.Add("`" & rsData.GetName(i) & "`")
                             Next
 
-                            Dim countRows As Integer = 0
                             ' One INSERT per row. An empty table produces only its CREATE and a
                             ' blank line.
                             While rsData.Read()
@@ -80,7 +79,6 @@ Public Class Dbackup
                                 Next
                                 sw.WriteLine(
                                 $"INSERT INTO `{tabla}` ({String.Join(", ", columnas)}) VALUES ({String.Join(", ", values)});")
-                                countRows += 1
                             End While
                             sw.WriteLine()
                         End Using
