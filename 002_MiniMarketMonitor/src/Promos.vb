@@ -356,7 +356,7 @@ Public Class Promos
 
     Private Sub ingcod_KeyDown(sender As Object, e As KeyEventArgs) Handles ingcod.KeyDown
         ' 13 is the Enter key.
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Enter Then
             Dim codal As String = ingcod.Text
             Dim Ooart As New Larticulos
             Dim dr As MySqlDataReader = Ooart.Busca_art(codal)
@@ -480,7 +480,7 @@ Public Class Promos
 
 
     Private Sub DgvVen_KeyDown(sender As Object, e As KeyEventArgs) Handles DgvVen.KeyDown
-        If e.KeyCode = 46 AndAlso DgvVen.CurrentRow IsNot Nothing Then ' 46 es el código de Suprimir (Supr)
+        If e.KeyCode = Keys.Delete AndAlso DgvVen.CurrentRow IsNot Nothing Then ' Suprimir (Supr)
             Dim result As DialogResult = MessageBox.Show("¿Está seguro que desea eliminar este producto?", "Confirmar", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
 
             ' Nothing is deleted from promo here: the grid removes the row itself, and guarda_Click
