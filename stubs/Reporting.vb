@@ -47,13 +47,13 @@ Namespace Global.AspNetCore.Reporting
                 Next
             Next
 
-            Using fuente As New Font(FontFamily.GenericMonospace, 8)
+            Using letra As New Font(FontFamily.GenericMonospace, 8)
                 Dim ancho As Integer = 1, alto As Integer = 1
                 Using medida As New Bitmap(1, 1), g As Graphics = Graphics.FromImage(medida)
                     For Each linea In lineas
-                        ancho = Math.Max(ancho, CInt(Math.Ceiling(g.MeasureString(linea, fuente).Width)))
+                        ancho = Math.Max(ancho, CInt(Math.Ceiling(g.MeasureString(linea, letra).Width)))
                     Next
-                    alto = CInt(Math.Ceiling(fuente.GetHeight(g))) * lineas.Count
+                    alto = CInt(Math.Ceiling(letra.GetHeight(g))) * lineas.Count
                 End Using
                 For Each imagen In imagenes
                     ancho = Math.Max(ancho, imagen.Width)
@@ -68,8 +68,8 @@ Namespace Global.AspNetCore.Reporting
                         y += imagen.Height
                     Next
                     For Each linea In lineas
-                        g.DrawString(linea, fuente, Brushes.Black, 0, y)
-                        y += fuente.GetHeight(g)
+                        g.DrawString(linea, letra, Brushes.Black, 0, y)
+                        y += letra.GetHeight(g)
                     Next
                     Using ms As New MemoryStream()
                         pagina.Save(ms, ImageFormat.Png)

@@ -17,7 +17,7 @@ Public Class TicketTests
         Return nuevo
     End Function
 
-    Private Shared Function Filas(nombre As String) As DataTable
+    Private Shared Function Fuente(nombre As String) As DataTable
         Return LocalReport.Ultimo.fuentes.Single(Function(f) f.Key = nombre).Value
     End Function
 
@@ -35,11 +35,11 @@ Public Class TicketTests
         Loginp.imp = 1
         Assert.NotNull(Imprimir(idVenta))
         Assert.Equal("ticket58.rdlc", Path.GetFileName(LocalReport.Ultimo.rutaReporte))
-        Dim venta As DataRow = Filas("Ventas").Rows.Cast(Of DataRow).Single()
+        Dim venta As DataRow = Fuente("Ventas").Rows.Cast(Of DataRow).Single()
         Assert.Equal(idVenta, CInt(venta("Id")))
         Assert.Equal(1850D, CDec(venta("tot")))
         Assert.Equal("Contado", CStr(venta("forma")))
-        Assert.Equal({"Yerba 500g", "Galletitas"}, Filas("prod").Rows.Cast(Of DataRow).Select(Function(r) CStr(r("des"))).ToArray())
+        Assert.Equal({"Yerba 500g", "Galletitas"}, Fuente("prod").Rows.Cast(Of DataRow).Select(Function(r) CStr(r("des"))).ToArray())
 
         Loginp.imp = 2
         Assert.NotNull(Imprimir(idVenta))

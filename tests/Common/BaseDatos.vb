@@ -22,13 +22,13 @@ Public Module BaseDatos
         For Each campo In GetType(Conect).Assembly.GetType(GetType(Conect).Namespace & ".Loginp").GetFields()
             campo.SetValue(Nothing, If(campo.FieldType.IsValueType, Activator.CreateInstance(campo.FieldType), Nothing))
         Next
-        Dim sql As String = Path.Combine(Raiz(), "003_MiniMarketservidor", "db")
+        Dim carpetaSql As String = Path.Combine(Raiz(), "003_MiniMarketservidor", "db")
         Dim c As New Conect
         c.Conecta()
-        Ejecutar(Conect.conn, "DROP DATABASE IF EXISTS mback;" & File.ReadAllText(Path.Combine(sql, "mback.sql")))
+        Ejecutar(Conect.conn, "DROP DATABASE IF EXISTS mback;" & File.ReadAllText(Path.Combine(carpetaSql, "mback.sql")))
         c.Dcon()
         c.Conectax()
-        Ejecutar(Conect.connx, "DROP DATABASE IF EXISTS Marketdb;" & File.ReadAllText(Path.Combine(sql, "Marketdb.sql")))
+        Ejecutar(Conect.connx, "DROP DATABASE IF EXISTS Marketdb;" & File.ReadAllText(Path.Combine(carpetaSql, "Marketdb.sql")))
         c.Dconx()
         File.Delete(Path.Combine(Application.StartupPath, "Config.accdb"))
     End Sub
