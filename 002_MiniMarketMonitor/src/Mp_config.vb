@@ -28,25 +28,7 @@ Public Class Mp_config
         GroupBox1.Enabled = False
 
 
-        tta.Text = Loginp.token
-        tuis.Text = Loginp.userid
-        tcs.Text = Loginp.clientsecret
-        ' Loginp.modo holds the save-side CInt of a Boolean: -1 is test (True) and 0 is production
-        ' (False). Any other value leaves both options unchecked.
-        If Loginp.modo = -1 Then
-
-            test.Checked = True
-            prod.Checked = False
-
-        ElseIf Loginp.modo = 0 Then
-
-            test.Checked = False
-            prod.Checked = True
-        Else
-            test.Checked = False
-            prod.Checked = False
-
-        End If
+        MostrarCuenta()
 
 
 
@@ -117,6 +99,18 @@ Public Class Mp_config
 
     End Sub
 
+    ''' <summary>
+    ''' Shows the stored account. Loginp.modo holds the save-side CInt of a Boolean: -1 is test
+    ''' (True) and 0 is production (False). Any other value leaves both options unchecked.
+    ''' </summary>
+    Private Sub MostrarCuenta()
+        tta.Text = Loginp.token
+        tuis.Text = Loginp.userid
+        tcs.Text = Loginp.clientsecret
+        test.Checked = (Loginp.modo = -1)
+        prod.Checked = (Loginp.modo = 0)
+    End Sub
+
     Private Sub editar_Click(sender As Object, e As EventArgs) Handles editar.Click
         cancel.Visible = True
         guarda.Visible = True
@@ -135,11 +129,7 @@ Public Class Mp_config
         guarda.Visible = False
         editar.Visible = True
 
-        tta.Text = Loginp.token
-        tuis.Text = Loginp.userid
-        tcs.Text = Loginp.clientsecret
-        test.Checked = (Loginp.modo = -1)
-        prod.Checked = (Loginp.modo = 0)
+        MostrarCuenta()
 
         tta.ReadOnly = True
         tuis.ReadOnly = True
