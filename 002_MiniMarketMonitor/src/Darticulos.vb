@@ -58,7 +58,7 @@ Public Class Darticulos
     End Sub
 
     ''' <summary>
-    ''' Cost and stock data for Update_artstkmas. Here stk is the new total, not a quantity to add.
+    ''' Cost and stock data for Update_artstkmas. Here stk is a quantity to add to the stock.
     ''' </summary>
     Sub New(ByVal art As String, ByVal cosp As Double, ByVal cp As Integer, ByVal cos As Double, ByVal pvp As Double, ByVal stk As Double) '// Datos de costos y stock
         a_art = art
@@ -349,8 +349,7 @@ Public Class Darticulos
     End Function
 
     ''' <summary>
-    ''' Unlike Update_artstkmen, this writes stock as an absolute value: passing 12 stores 12
-    ''' whatever was there before.
+    ''' Like Update_artstkmen, but adds: passing 12 raises the stock stored now by 12.
     ''' </summary>
     Public Function Update_artstkmas(ByVal dor As Darticulos) As Boolean '// actualiza stock y costos del articulo
         ' Conectax runs before the Try, so a connection failure goes to the caller and Dconx is
@@ -358,7 +357,7 @@ Public Class Darticulos
         Conectax(False)
         Try
             Dim sql As String        '//  actualiza el stock de un articulo y sus costos 
-            sql = "UPDATE articulos SET costo_p=@cosp,  can_pack=@cp,  costo=@cos,  pvp=@pvp, stock=@stk WHERE cod=@art"
+            sql = "UPDATE articulos SET costo_p=@cosp,  can_pack=@cp,  costo=@cos,  pvp=@pvp, stock=stock+@stk WHERE cod=@art"
             Using comando As New MySqlCommand(sql, connx)
                 comando.Parameters.AddWithValue("@art", Me.Artarticulos)
                 comando.Parameters.AddWithValue("@cosp", Me.Cosparticulos)

@@ -5,7 +5,7 @@ Public Class Ingstock
     ''' </summary>
     Private pu, ps, pp, pv As Double
     Private des, arti As String
-    Private cant, cp, mar, sta, stk As Integer
+    Private cant, cp, mar, sta As Integer
 
     Private Sub Ingstock_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim estilo As New EstiloDatagridpro(DataGridView1)
@@ -48,7 +48,8 @@ Public Class Ingstock
 
     Private Sub ingreso_Click(sender As Object, e As EventArgs) Handles ingreso.Click
         Dim contador As Integer = 0
-        For Each dgr As DataGridViewRow In DataGridView1.Rows
+        ' A stored row leaves the grid; one that fails stays there, and the user is told.
+        For Each dgr As DataGridViewRow In DataGridView1.Rows.Cast(Of DataGridViewRow).ToList()
             If dgr.Cells(0).Value IsNot Nothing Then ' Verificar si la celda tiene un valor antes de procesarla
                 Try
                     arti = dgr.Cells(0).Value
@@ -57,14 +58,17 @@ Public Class Ingstock
                     cp = dgr.Cells(4).Value
                     pu = dgr.Cells(5).Value
                     pv = dgr.Cells(6).Value
-                    ' The stock written is the value read when the code was looked up, plus the
-                    ' entered quantity. For example, 40 in stock and 12 entered gives 52.
-                    stk = dgr.Cells(7).Value + cant
-
+                    ' The entered quantity is added to the stock stored now. For example, 40 in
+                    ' stock and 12 entered gives 52.
                     Dim ar As New Larticulos
-                    ar.Update_artstkmas(arti, pp, cp, pu, pv, stk)
-                    contador += 1
+                    If ar.Update_artstkmas(arti, pp, cp, pu, pv, cant) Then
+                        contador += 1
+                        DataGridView1.Rows.Remove(dgr)
+                    Else
+                        MsgBox("Error al ingresar el stock de " & arti, MsgBoxStyle.Critical)
+                    End If
                 Catch ex As Exception
+                    MsgBox("Error al ingresar el stock de " & arti & ": " & ex.Message, MsgBoxStyle.Critical)
                 End Try
             End If
         Next
@@ -72,7 +76,6 @@ Public Class Ingstock
         If contador > 0 Then
             MsgBox("Los Stock se han Modificado con EXITO")
         End If
-        DataGridView1.Rows.Clear()
         codigo.Focus()
 
     End Sub
@@ -81,7 +84,7 @@ Public Class Ingstock
             arti = codigo.Text
             Dim art As New Larticulos
             Dim dr As MySqlDataReader = art.Busca_art(arti)
-            ' When no product matches, the fields keep the values from the previous lookup.
+            ' When no product matches, the fields are emptied, with one unit per pack.
             If dr.Read Then
                 des = dr("des")
                 pp = dr("costo_p")
@@ -90,6 +93,14 @@ Public Class Ingstock
                 pv = dr("pvp")
                 mar = dr("margen")
                 sta = dr("stock")
+            Else
+                des = ""
+                pp = 0
+                cp = 1
+                pu = 0
+                pv = 0
+                mar = 0
+                sta = 0
             End If
             dr.Close()
             descri.Text = des

@@ -28,7 +28,8 @@ Public Class StockTests
 
     ''' <summary>
     ''' The low-stock list shows a supplier's articles at or under their minimum that ask for a
-    ''' warning; an intake of two looked-up codes adds to both, and the list empties.
+    ''' warning; an intake of two looked-up codes, one of them on two lines, adds every line, and
+    ''' the list empties.
     ''' </summary>
     <Fact>
     Public Sub LosMinimosDeUnProveedorSeReponenConUnIngreso()
@@ -36,7 +37,7 @@ Public Class StockTests
 
         Dim i As New Ingstock
         i.Show()
-        For Each linea In {("A1", "12"), ("A3", "6")}
+        For Each linea In {("A1", "10"), ("A3", "6"), ("A1", "2")}
             i.codigo.Text = linea.Item1
             Eventos.Pulsar(i.codigo, Keys.Enter)
             i.cantidad.Text = linea.Item2
@@ -78,5 +79,27 @@ Public Class StockTests
 
         Assert.Equal("14400.00|12|1200.00|1500.00|64.000",
                      BaseDatos.Valor("Marketdb", "SELECT CONCAT_WS('|', costo_p, can_pack, costo, pvp, stock) FROM articulos WHERE cod='A3'"))
+    End Sub
+
+    ''' <summary>
+    ''' A code that matches no article shows none of the article looked up before it; its line
+    ''' updates nothing, so the user is told and the line stays in the grid.
+    ''' </summary>
+    <Fact>
+    Public Sub UnCodigoQueNoExisteNoTomaLosDatosDelAnteriorYSuLineaQueda()
+        Dim i As New Ingstock
+        i.Show()
+        For Each codigo In {"A3", "NOEXISTE"}
+            i.codigo.Text = codigo
+            Eventos.Pulsar(i.codigo, Keys.Enter)
+        Next
+        Assert.Equal("", i.descri.Text)
+        Assert.Equal(0.0.ToString("C"), i.precio.Text)
+        i.agregar.PerformClick()
+        i.ingreso.PerformClick()
+
+        Assert.Equal("Error al ingresar el stock de NOEXISTE", Dialogos.Ultimo())
+        Assert.Equal(1, i.DataGridView1.Rows.Count)
+        Assert.Equal(40D, Stock("A3"))
     End Sub
 End Class

@@ -51,8 +51,7 @@ Public Class Darticulos
         Me.a_pvp = PVP
     End Sub
     ''' <summary>
-    ''' Sets exactly the six values that Update_artstkmas writes. Stock here is the new absolute
-    ''' total.
+    ''' Sets exactly the six values that Update_artstkmas writes. Stock here is a quantity to add.
     ''' </summary>
     Public Sub New(art As String, cosp As Double, cp As Integer, cos As Double, PVP As Double, stk As Double) 'update STOCK
         Me.a_art = art
@@ -341,13 +340,12 @@ Public Class Darticulos
         ' returning False.
         Conectax()
         Try
-            ' Unlike Update_artstkmen, stock is overwritten. To go from 7 to 19 units, pass 19,
-            ' not 12.
+            ' Like Update_artstkmen, but adds: to go from 7 to 19 units, pass 12.
             Dim Query As String = "UPDATE articulos SET " &
                               "costo_p=@cosp, " &
                               " can_pack=@cp, " &
                               " costo=@cos, " &
-                              " pvp=@pvp, stock=@stk " &
+                              " pvp=@pvp, stock=stock+@stk " &
                               "WHERE cod=@art"
             Using cmd As New MySqlCommand(Query, connx)
                 'paramentros para la actualizacion
