@@ -214,10 +214,10 @@ Public Class Ventas
                 'busqueda de producto en comparcas 
                 cod = ingcod.Text
                 ' Scale barcode layout when the first two characters match Loginp.pre: characters
-                ' 2-4 are the product code and 5-11 the weight. Input needs at least 2 characters,
-                ' and at least 13 when the prefix matches, or Substring throws.
-                prefijo = cod.Substring(0, 2)
-                If prefijo = Loginp.pre Then
+                ' 2-4 are the product code and 5-11 the weight. A code shorter than 13 characters
+                ' is looked up as it stands.
+                prefijo = Strings.Left(cod, 2)
+                If cod.Length >= 13 AndAlso prefijo = Loginp.pre Then
                     Dim cods As String = cod.Substring(2, 3)
                     ' The weight is read in thousandths. For example, "0001250" gives 1250 / 1000
                     ' = 1.250.
@@ -241,9 +241,13 @@ Public Class Ventas
                         ' product code, and are never merged. Example: price 2000 at 1.250 gives
                         ' an amount of 2500.
                         DgvVen.Rows.Add(cods, can, desc, precio, importe, idfam, 1)
+                        totalsum = TotalLineas()
+                        tot.Text = totalsum.ToString("C")
+                        CalcularTotales()
                         ingcod.Clear()
                         ingcod.Focus()
                     End If
+                    r.Close()
                 Else
                     codigo = ingcod.Text
                     AgregarArticulo(codigo)
@@ -448,7 +452,9 @@ Public Class Ventas
         DgvFp.Visible = False
         txtfp.Clear()
         Label15.Text = fpago.Text
-        ' The surcharge is a percentage of the current total. For example, 1000 at 10 gives 1100.
+        ' The surcharge is a percentage of the lines' total, so it replaces one chosen before. For
+        ' example, 1000 at 10 gives 1100.
+        totalsum = TotalLineas()
         totalsum = totalsum + ((totalsum * tas) / 100)
         tot.Text = totalsum.ToString("C")
         nuevo.Enabled = True
@@ -858,9 +864,10 @@ Public Class Ventas
         nuevo.Enabled = True
         Label15.Text = "Pago Contado"
 
-        ' A zero rate leaves the total unchanged. A non-zero rate also updates totfp to the
-        ' surcharged total.
+        ' The total is worked out again from the lines, so a surcharge chosen before is dropped. A
+        ' zero rate leaves it at that. A non-zero rate also updates totfp to the surcharged total.
         tas = fpagos.recargo(idfp)
+        totalsum = TotalLineas()
         tot.Text = totfp.ToString("C")
         If tas = 0 Then
             totalsum = totalsum + ((totalsum * tas) / 100)
@@ -883,6 +890,7 @@ Public Class Ventas
         nuevo.Enabled = False
         Label15.Text = "Cuenta Corriente"
         tas = fpagos.recargo(idfp)
+        totalsum = TotalLineas()
         tot.Text = totfp.ToString("C")
         If tas = 0 Then
             totalsum = totalsum + ((totalsum * tas) / 100)
@@ -905,6 +913,7 @@ Public Class Ventas
         Label15.Text = "Pago Mixto"
 
         tas = fpagos.recargo(idfp)
+        totalsum = TotalLineas()
         tot.Text = totfp.ToString("C")
         If tas = 0 Then
             totalsum = totalsum + ((totalsum * tas) / 100)
@@ -925,6 +934,7 @@ Public Class Ventas
         nuevo.Enabled = True
         Label15.Text = "Tarjeta de Debito"
         tas = fpagos.recargo(idfp)
+        totalsum = TotalLineas()
         tot.Text = totfp.ToString("C")
         If tas = 0 Then
             totalsum = totalsum + ((totalsum * tas) / 100)
@@ -947,6 +957,7 @@ Public Class Ventas
         Label15.Text = "Mercado Pago"
 
         tas = fpagos.recargo(idfp)
+        totalsum = TotalLineas()
         tot.Text = totfp.ToString("C")
         If tas = 0 Then
             totalsum = totalsum + ((totalsum * tas) / 100)
@@ -969,6 +980,7 @@ Public Class Ventas
         Label15.Text = "Transferencia Bancaria"
         'Consulta si f.pagos tiene recargo
         tas = fpagos.recargo(idfp)
+        totalsum = TotalLineas()
         tot.Text = totfp.ToString("C")
         If tas = 0 Then
             totalsum = totalsum + ((totalsum * tas) / 100)
@@ -1035,6 +1047,19 @@ Public Class Ventas
             End If
         End If
     End Sub
+
+    ''' <summary>
+    ''' The sum of the line amounts (column 4), before any payment surcharge.
+    ''' </summary>
+    Private Function TotalLineas() As Double
+        Dim suma As Double = 0
+        For Each row As DataGridViewRow In DgvVen.Rows
+            If row.Cells(4).Value IsNot Nothing Then
+                suma += row.Cells(4).Value
+            End If
+        Next
+        Return suma
+    End Function
 
     ' Función modular para contar y bloquear el botón
     Private Sub CalcularTotales()

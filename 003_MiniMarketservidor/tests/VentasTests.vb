@@ -35,7 +35,7 @@ Public Class VentasTests
     End Sub
 
     ' Debito (a fixed button) and a method picked from Otras Formas de Pago add their surcharge to
-    ' the sale and its payment; Mixto charges the surcharge only on the part not paid in cash;
+    ' the sale and its payment, once, however often the buttons are pressed; Mixto charges the surcharge only on the part not paid in cash;
     ' Cuenta records the customer.
     <Fact>
     Public Sub CadaFormaDePagoCobraSuRecargoYLaCuentaGuardaElCliente()
@@ -47,6 +47,10 @@ Public Class VentasTests
         Dim v As Ventas = Turno.Pantalla(Of Ventas)(m)
 
         Turno.Escanear(v, "A1")
+        v.Button8.PerformClick()
+        v.Button8.PerformClick()
+        v.Button3.PerformClick()
+        Assert.Equal(1000.ToString("C"), v.tot.Text)
         v.Button8.PerformClick()
         Assert.Equal(1050.ToString("C"), v.tot.Text)
         v.nuevo.PerformClick()
@@ -93,6 +97,31 @@ Public Class VentasTests
         Assert.Equal(27, Turno.Stock("A2"))
         Assert.Equal(0, Turno.Stock("P1"))
         Assert.Equal(4900D, CDec(BaseDatos.Valor("Marketdb", "SELECT tot FROM ventas")))
+    End Sub
+
+    ' With the scale on, a weighed barcode (prefix 20, article 123, 1250 grams, check digit) adds
+    ' price times weight to the total; an empty, short or unknown scale code adds nothing.
+    <Fact>
+    Public Sub ConBalanzaElCodigoPesadoSumaAlTotalYLosCodigosMalosNoAgreganNada()
+        Turno.Articulo("123", "Queso", 2000, 10)
+        Loginp.blz = 1
+        Loginp.pre = 20
+        Try
+            Dim m As inicio_admin = Turno.Abrir()
+            Dim v As Ventas = Turno.Pantalla(Of Ventas)(m)
+            Turno.Escanear(v, "", "2012", "2099900012505", "2012300012505")
+            Assert.Equal(1, Turno.Filas(v.DgvVen))
+            Assert.Equal(2500.ToString("C"), v.tot.Text)
+            Assert.Equal("1", v.Label3.Text)
+            Turno.CobrarContado(v)
+
+            Assert.Empty(Dialogos.Vistos)
+            Assert.Equal(2500D, CDec(BaseDatos.Valor("Marketdb", "SELECT tot FROM ventas")))
+            Assert.Equal(8.75, Turno.Stock("123"))
+        Finally
+            Loginp.blz = 0
+            Loginp.pre = 0
+        End Try
     End Sub
 
     ' An unknown code (or Enter on an empty box) adds nothing, and the next code still sells.
