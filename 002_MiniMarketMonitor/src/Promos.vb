@@ -327,8 +327,8 @@ Public Class Promos
         ' Recorrer el DataTable y agregar filas al DataGridView
         For Each row As DataRow In prod.Rows
             ' Values go in the same order as the DgvVen columns. Column 4 gets the article's pvp
-            ' as stored.
-            DgvVen.Rows.Add(row("cod_art"), row("can"), row("des"), row("costo"), row("pvp"))
+            ' times the quantity, as ingcod_KeyDown gives it.
+            DgvVen.Rows.Add(row("cod_art"), row("can"), row("des"), row("costo"), row("pvp") * row("can"))
         Next
 
         totalsum = 0
@@ -336,7 +336,7 @@ Public Class Promos
 
         For Each row2 As DataGridViewRow In DgvVen.Rows
             If row2.Cells(0).Value IsNot Nothing Then
-                ' Cost is multiplied by quantity here, while column 4 is summed as it stands. With
+                ' Cost is multiplied by quantity here, while column 4 already holds the amount. With
                 ' cost 1.50 × 4 plus 2.00 × 1, totalcos is 8.00.
                 totalcos += Convert.ToDouble(row2.Cells(3).Value) * Convert.ToInt32(row2.Cells(1).Value)
                 totalsum += Convert.ToDouble(row2.Cells(4).Value)

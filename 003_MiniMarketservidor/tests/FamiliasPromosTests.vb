@@ -50,9 +50,11 @@ Public Class FamiliasPromosTests
         Assert.Equal("0|250.00|300.00", Valor("SELECT CONCAT(fam, '|', costo, '|', pvp) FROM articulos WHERE cod='P1'"))
         Assert.Equal("7790000000012:1,779001:2", Valor("SELECT GROUP_CONCAT(cod, ':', can ORDER BY cod) FROM promo WHERE idp='P1'"))
 
+        ' Opened, each component's amount is its price times its quantity (2 x 150 + 80).
         ' Editing: the sugar row is dropped with the Delete key, and saving keeps the rest at their cost.
         AbrirPromo(p, "P1")
         Assert.Equal(2, p.DgvVen.Rows.Count)
+        Assert.Equal(380.0.ToString("C"), p.Label11.Text)
         p.editar.PerformClick()
         p.DgvVen.CurrentCell = p.DgvVen.Rows(1).Cells(0)
         Dialogos.Respuestas("eliminar este producto") = DialogResult.Yes
