@@ -23,6 +23,7 @@ PRINTER=${MM_PRINTER:-PDF}
 export CUPS_SERVER=$DIR/cups.sock
 
 die() { echo "printer.sh: $*" >&2; exit 1; }
+running() { LC_ALL=C lpstat -r 2>/dev/null | grep -qx "scheduler is running"; }
 
 start() {
     local i
@@ -66,11 +67,12 @@ EOF
 
     cupsd -f -c "$DIR/conf/cupsd.conf" -s "$DIR/conf/cups-files.conf" </dev/null >>"$DIR/log/cupsd.out" 2>&1 &
     echo $! > "$DIR/cupsd.pid"
+    # lpstat -r exits 0 even while the scheduler is not yet up: its answer is what counts.
     for i in $(seq 1 50); do
-        lpstat -r >/dev/null 2>&1 && break
+        running && break
         sleep 0.2
     done
-    lpstat -r >/dev/null 2>&1 || die "cupsd does not answer, see $DIR/log"
+    running || die "cupsd does not answer, see $DIR/log"
     lpadmin -p "$PRINTER" -E -v cups-pdf:/ -P /usr/share/ppd/cups-pdf/CUPS-PDF_opt.ppd 2>&1 |
         { grep -v "deprecated" >&2 || true; }
     lpstat -v "$PRINTER" >/dev/null 2>&1 || die "queue $PRINTER was not created"
