@@ -351,14 +351,8 @@ Public Class Ventas
         ' Quick-entry lines use family 999 and flag 0. They always go in as a new row of quantity
         ' 1, with the configured code held in the hidden ingcod.
         DgvVen.Rows.Add(ingcod.Text, can, ingdes.Text, precio, importe, 999, 0)
-        totalsum = 0
-        ' The total is rebuilt from column 4 on every change. Cells with no value, such as the
-        ' new-entry row, are skipped.
-        For Each row As DataGridViewRow In DgvVen.Rows
-            If row.Cells(4).Value IsNot Nothing Then
-                totalsum += row.Cells(4).Value
-            End If
-        Next
+        ' The total is rebuilt from column 4 on every change.
+        totalsum = TotalLineas()
         tot.Text = totalsum.ToString("C")
 
         CalcularTotales()
@@ -419,24 +413,14 @@ Public Class Ventas
 
         Me.DgvVen.CurrentRow.Cells(4).Value = importe
 
-        totalsum = 0
-        For Each row As DataGridViewRow In DgvVen.Rows
-            If row.Cells(4).Value IsNot Nothing Then
-                totalsum += row.Cells(4).Value
-            End If
-        Next
+        totalsum = TotalLineas()
         tot.Text = totalsum.ToString("C")
         CalcularTotales()
     End Sub
 
 
     Private Sub DgvVen_UserDeletedRow(sender As Object, e As DataGridViewRowEventArgs) Handles DgvVen.UserDeletedRow
-        totalsum = 0
-        For Each row As DataGridViewRow In DgvVen.Rows
-            If row.Cells(4).Value IsNot Nothing Then
-                totalsum += row.Cells(4).Value
-            End If
-        Next
+        totalsum = TotalLineas()
         tot.Text = totalsum.ToString("C")
         CalcularTotales()
     End Sub
@@ -1049,7 +1033,8 @@ Public Class Ventas
     End Sub
 
     ''' <summary>
-    ''' The sum of the line amounts (column 4), before any payment surcharge.
+    ''' The sum of the line amounts (column 4), before any payment surcharge. Cells with no value,
+    ''' such as a new-entry row, are skipped.
     ''' </summary>
     Private Function TotalLineas() As Double
         Dim suma As Double = 0
@@ -1142,12 +1127,7 @@ Public Class Ventas
             End If
         End If
         r.Close()
-        totalsum = 0
-        For Each row As DataGridViewRow In DgvVen.Rows
-            If row.Cells(4).Value IsNot Nothing Then
-                totalsum += row.Cells(4).Value
-            End If
-        Next
+        totalsum = TotalLineas()
         tot.Text = totalsum.ToString("C")
         CalcularTotales()
 
